@@ -1,0 +1,28 @@
+Module MainApp
+    Sub Main()
+        Dim currentVersion As String = "1.0.0"
+        Dim versionURL As String = "https://yourhost.com/version.txt"
+
+        Try
+            Dim webClient As New Net.WebClient()
+            Dim latestVersion As String = webClient.DownloadString(versionURL).Trim()
+
+            ' Plain text inequality, so any different string, including an older version number,
+            ' triggers the update prompt.
+            If latestVersion <> currentVersion Then
+                Dim result = MsgBox("Update available. Download and install now?", MsgBoxStyle.YesNo)
+                If result = MsgBoxResult.Yes Then
+                    ' End exits the process at once, skipping the running message below.
+                    Process.Start("Updater.exe")
+                    End
+                End If
+            End If
+
+        Catch ex As Exception
+            System.IO.File.AppendAllText(IO.Path.Combine(Application.StartupPath, "error.txt"), ex.Message & Environment.NewLine)
+            MsgBox("Update check failed: " & ex.Message)
+        End Try
+
+        MsgBox("MainApp is running...")
+    End Sub
+End Module
