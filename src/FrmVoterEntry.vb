@@ -102,13 +102,13 @@ Partial Public Class FrmVoterEntry
     ''' The first three lines of LastWork.txt become nested folder names under Election beside the
     ''' executable, so they must be valid path segments.
     ''' </summary>
-    Private ReadOnly path As String = (System.IO.Path.Combine(Application.StartupPath, "Election", line(0), line(1), line(2)))
+    Private ReadOnly dataPath As String = (System.IO.Path.Combine(Application.StartupPath, "Election", line(0), line(1), line(2)))
 
     ''' <summary>
     ''' The database is always voterlist_.accdb in that folder and needs the ACE 12.0 OLE DB
     ''' provider installed. The connection is only created here, not opened.
     ''' </summary>
-    Private ReadOnly conn As OleDbConnection = New OleDbConnection(String.Format("Provider=Microsoft.ACE.OLEDB.12.0;Data Source={0}\voterlist_.accdb;Persist Security Info=False;", path))
+    Private ReadOnly conn As OleDbConnection = New OleDbConnection(String.Format("Provider=Microsoft.ACE.OLEDB.12.0;Data Source={0}\voterlist_.accdb;Persist Security Info=False;", dataPath))
     Private Declare Function LoadKeyboardLayout Lib "user32.dll" (ByVal pwszKLID As String, ByVal Flags As UInt32) As IntPtr
 
     Private Declare Function ActivateKeyboardLayout Lib "user32.dll" (ByVal hkl As IntPtr, ByVal Flags As UInt32) As IntPtr

@@ -1,7 +1,7 @@
 Module MainApp
     Sub Main()
         Dim currentVersion As String = "1.0.0"
-        Dim versionURL As String = "https://yourhost.com/version.txt"
+        Dim versionURL As String = If(ConfigurationManager.AppSettings("UpdateUrl"), "https://yourhost.com/version.txt")
 
         Try
             Dim webClient As New Net.WebClient()
@@ -12,7 +12,7 @@ Module MainApp
             If latestVersion <> currentVersion Then
                 Dim result = MsgBox("Update available. Download and install now?", MsgBoxStyle.YesNo)
                 If result = MsgBoxResult.Yes Then
-                    ' End exits the process at once, skipping the running message below.
+                    ' End exits the process at once, before the main window below is created.
                     Process.Start("Updater.exe")
                     End
                 End If
@@ -23,6 +23,6 @@ Module MainApp
             MsgBox("Update check failed: " & ex.Message)
         End Try
 
-        MsgBox("MainApp is running...")
+        Application.Run(FrmVoterList)
     End Sub
 End Module

@@ -39,6 +39,11 @@ Public Class frm_Sync
             Next
 
         Catch ex As Exception
+            ' The attachments still hold their files open, error.txt among them, so they are
+            ' released before the log is written.
+            For Each attachment As Net.Mail.Attachment In email.Attachments
+                attachment.Dispose()
+            Next
             File.AppendAllText(Path.Combine(Application.StartupPath, "error.txt"), ex.Message & Environment.NewLine)
             MessageBox.Show("Email sending failed: " & ex.Message, "Error")
             ' e.Result stays Nothing on success, and RunWorkerCompleted treats only an explicit
@@ -96,7 +101,7 @@ Public Class frm_Sync
             Using ping As New Net.NetworkInformation.Ping
                 ' Waits up to 2000 ms; any status other than Success, or an exception, counts as
                 ' offline.
-                Dim reply As Net.NetworkInformation.PingReply = ping.Send("8.8.8.8", 2000)
+                Dim reply As Net.NetworkInformation.PingReply = ping.Send(If(ConfigurationManager.AppSettings("PingHost"), "8.8.8.8"), 2000)
                 Return (reply.Status = Net.NetworkInformation.IPStatus.Success)
             End Using
         Catch ex As Exception
@@ -128,10 +133,10 @@ Public Class frm_Sync
             Next
 
             ' Set up the SMTP server and credentials
-            smtpServer = New Net.Mail.SmtpClient("smtp.gmail.com")
-            smtpServer.Port = 587
-            smtpServer.Credentials = New Net.NetworkCredential("backup.sender@mail.example", "YOUR_SMTP_APP_PASSWORD")
-            smtpServer.EnableSsl = True
+            smtpServer = New Net.Mail.SmtpClient(If(ConfigurationManager.AppSettings("SmtpHost"), "smtp.gmail.com"))
+            smtpServer.Port = CInt(If(ConfigurationManager.AppSettings("SmtpPort"), "587"))
+            smtpServer.Credentials = New Net.NetworkCredential(If(ConfigurationManager.AppSettings("SmtpUser"), "backup.sender@mail.example"), If(ConfigurationManager.AppSettings("SmtpPassword"), "YOUR_SMTP_APP_PASSWORD"))
+            smtpServer.EnableSsl = CBool(If(ConfigurationManager.AppSettings("SmtpSsl"), "True"))
             bgWorker.RunWorkerAsync(attachmentList)
         Catch ex As Exception
             File.AppendAllText(Path.Combine(Application.StartupPath, "error.txt"), ex.Message & Environment.NewLine)

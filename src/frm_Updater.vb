@@ -28,7 +28,7 @@ Public Class frm_Updater
     Private Function checkconnectivity() As Boolean
         Try
             Using ping As New Ping()
-                Dim reply As PingReply = ping.Send("8.8.8.8", 2000)
+                Dim reply As PingReply = ping.Send(If(ConfigurationManager.AppSettings("PingHost"), "8.8.8.8"), 2000)
                 Return (reply.Status = IPStatus.Success)
             End Using
         Catch ex As Exception
@@ -50,7 +50,7 @@ Public Class frm_Updater
             Return
         End If
         ' URL to the version.txt on the GitHub repository
-        Dim githubVersionUrl As String = "https://raw.githubusercontent.com/example-owner/VoterlistUpdater/refs/heads/main/version.txt"
+        Dim githubVersionUrl As String = If(ConfigurationManager.AppSettings("VersionUrl"), "https://raw.githubusercontent.com/example-owner/VoterlistUpdater/refs/heads/main/version.txt")
 
         Try
             ' Use WebClient to download the version from GitHub
