@@ -309,9 +309,19 @@ Public Class FrmMoveVoter
                 ' moved voter takes the first freed serial.
                 Voter_Slno = Dgv2.Rows(CurrentIndex).Cells(0).Value + 1
             ElseIf CmbSelectCategory.Text = "Insert Before Begin" Then
+                ' The target's serials move up by the number marked, freeing 1 onwards.
+                If (conn.State = ConnectionState.Open) Then
+                    conn.Close()
+                End If
+                conn.Open()
+                Dim cmd_Shift As New OleDbCommand("UPDATE voterlist SET slno = slno + ? WHERE areaid = ?", conn)
+                cmd_Shift.Parameters.AddWithValue("?", CInt(LblTotalMoveData.Text))
+                cmd_Shift.Parameters.AddWithValue("?", LblAreaId2.Text)
+                cmd_Shift.ExecuteNonQuery()
                 Voter_Slno = 1
             End If
-            If (CmbSelectCategory.Text = "Insert After Selection") Then
+            ' Every placement moves the marked voters the same way, from its first serial.
+            If Voter_Slno > 0 Then
                 If (conn.State = ConnectionState.Open) Then
                     conn.Close()
                 End If
@@ -341,10 +351,6 @@ Public Class FrmMoveVoter
                     End Try
                 Next i
                 MessageBox.Show("Move Success", "Moving Voter", MessageBoxButtons.OK, MessageBoxIcon.Information)
-            ElseIf CmbSelectCategory.Text = "Insert After End" Then
-
-            ElseIf CmbSelectCategory.Text = "Insert Before Begin" Then
-
             End If
             ' Must run before LoadText, because it reads the start row's serial and the end row
             ' from Dgv1 as it was before the move.

@@ -37,10 +37,9 @@ Partial Public Class FrmVoterEntry
             BtnInsertAfter.Enabled = True
         ElseIf BtnEAdd.Text = "&Save" Then
 
-            ' Saving needs a current grid row; with none, CurrentRow is Nothing and this line
-            ' throws.
-            Dim I1 = Dgv1.CurrentRow.Index
-            Load_Grid(Dgv1(0, I1).Value)
+            ' The current row's serial is used only by an edit; an area with no voters yet has no
+            ' current row, and a new entry is saved without one.
+            Load_Grid(If(Dgv1.CurrentRow Is Nothing, 0, Dgv1(0, Dgv1.CurrentRow.Index).Value))
 
             If LblMode.Text <> "EditMode" Then
                 ' Serials are repaired only for a new entry and must run before TxtSlNo is cleared
