@@ -76,7 +76,7 @@ Partial Class FrmLogin
         Me.AcceptButton = Me.BtnLogin
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 16.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(320, 155)
+        Me.ClientSize = New System.Drawing.Size(320, 185)
         Me.ControlBox = False
         Me.Controls.Add(Me.BtnLogin)
         Me.Controls.Add(Me.TxtPassword)

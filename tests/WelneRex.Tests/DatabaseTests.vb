@@ -18,4 +18,23 @@ Public Class DatabaseTests
         Assert.AreEqual("V1 /F-R S", entry.Dgv1(2, 0).Value)
         Assert.AreEqual("V2 S/F-R S", entry.Dgv1(2, 1).Value)
     End Sub
+
+    <Test>
+    Public Sub TextComparesIgnoreCase()
+        Dim main = Forms.FrmVoterList
+        main.Show()
+        Forms.FrmLogin.TxtUserName.Text = "ADMIN"
+        Forms.FrmLogin.TxtPassword.Text = "admin"
+        Forms.FrmLogin.BtnLogin.PerformClick()
+        Assert.AreEqual("Admin Mode", main.LblMode.Text)
+    End Sub
+
+    <Test>
+    Public Sub AMissingDatabaseFileIsAnErrorAndIsNotCreated()
+        File.Delete(DbFile)
+        Answer(Ok)
+        LogIn().mnu_MissingVoter.PerformClick()
+        StringAssert.Contains("Could not find file", Messages.Single())
+        Assert.IsFalse(File.Exists(DbFile))
+    End Sub
 End Class

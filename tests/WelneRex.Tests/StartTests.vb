@@ -1,5 +1,8 @@
+Imports System.Reflection
 
-
+''' <summary>
+''' The start, login and logout.
+''' </summary>
 Public Class StartTests
     Inherits UiTest
 
@@ -19,5 +22,31 @@ Public Class StartTests
         ServeVersion("1.0.0")
         MainApp.Main()
         Assert.AreEqual("menus False, login True in main True", seen)
+    End Sub
+
+    <Test>
+    Public Sub LoginShowsTheModeAndMenusAndLogoutHidesThemAgain()
+        Dim main = LogIn()
+        Assert.AreEqual("Admin Mode", main.LblMode.Text)
+        Assert.IsTrue(main.MnuStrip1.Visible AndAlso main.LnkLogout.Visible AndAlso main.MnuFindnReplace.Enabled AndAlso main.MnuReplace.Enabled)
+        Assert.IsFalse(Forms.FrmLogin.Visible)
+        GetType(LinkLabel).GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(main.LnkLogout, {New LinkLabelLinkClickedEventArgs(main.LnkLogout.Links(0))})
+        Assert.IsFalse(main.MnuStrip1.Visible OrElse main.LblMode.Visible OrElse main.MnuFindnReplace.Enabled)
+        Assert.IsTrue(Forms.FrmLogin.Visible)
+    End Sub
+
+    <Test>
+    Public Sub LoginRefusesABlankFieldAndAWrongPair()
+        Dim main = Forms.FrmVoterList
+        main.Show()
+        Dim login = Forms.FrmLogin
+        Answer(Ok, Ok)
+        login.TxtUserName.Text = "admin"
+        login.BtnLogin.PerformClick()
+        login.TxtPassword.Text = "wrong"
+        login.BtnLogin.PerformClick()
+        CollectionAssert.AreEqual({"Please enter User Name and Password", "Wrong User Name or Password"}, Messages)
+        Assert.IsTrue(login.Visible)
+        Assert.IsFalse(main.MnuStrip1.Visible)
     End Sub
 End Class
