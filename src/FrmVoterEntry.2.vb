@@ -9,6 +9,8 @@ Partial Public Class FrmVoterEntry
             ' The print button depends on the exact mode text shown on FrmVoterList.
             BtnPrint.Enabled = If(FrmVoterList.LblMode.Text = "Admin Mode" OrElse FrmVoterList.LblMode.Text = "Demo Operator", True, False)
             CmbCategory.Text = "Select"
+            ' Find and Replace works on the area open here; closing this form disables it.
+            FrmVoterList.MnuFindnReplace.Enabled = True
 
             ' GROUP BY lists each area name once.
             AutoGetData(CmbAreaName, "SELECT NAM FROM area GROUP BY NAM", conn)

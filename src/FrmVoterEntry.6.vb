@@ -10,15 +10,13 @@ Partial Public Class FrmVoterEntry
         Try
             ' Update existing records with higher SL No and shift them down
             Dim insertAfterSlNo As Integer = Convert.ToInt32(TxtSlNo.Text)      'insert after this value
-            ' This is the row count of the area, not the highest serial. It equals the last serial
-            ' only while serials run 1..count without gaps or duplicates.
-            Dim lastSlNo As Integer = Sl_No_Change(LblAreaID.Text, conn)       'last entry
-
-            ' Sl_No_Change closes the connection it is given, so it must be reopened here before
-            ' the updates.
             If conn.State = ConnectionState.Closed Then
                 conn.Open()
             End If
+            ' The highest serial, not the row count, so rows past a gap left by a delete shift too.
+            Dim lastCmd As New OleDbCommand("SELECT MAX(slno) FROM voterlist WHERE areaid = ?", conn)
+            lastCmd.Parameters.AddWithValue("?", LblAreaID.Text)
+            Dim lastSlNo As Integer = Val(lastCmd.ExecuteScalar().ToString())       'last entry (none: 0)
             ' Runs from the highest serial downward so each row moves into a slot already vacated.
             ' Counting upward would move a row onto the next one and then move both together. With
             ' 10 rows and TxtSlNo at 4, serials 10..4 become 11..5, leaving 4 free.
@@ -332,13 +330,16 @@ Partial Public Class FrmVoterEntry
             Return
         End If
 
-        ' Swap all cell values EXCEPT slno in DataGridView
+        ' Swap all cell values EXCEPT slno in DataGridView; for the display only, so the swapped
+        ' AcList and Part No are not written to the voter still at each serial.
+        RemoveHandler Dgv1.CellValueChanged, AddressOf Dgv1_CellValueChanged
         For i = 0 To dgv.ColumnCount - 1
             If dgv.Columns(i).Name.ToLower = "slno" Then Continue For
             Dim temp = dgv.Rows(currentIndex).Cells(i).Value
             dgv.Rows(currentIndex).Cells(i).Value = dgv.Rows(targetIndex).Cells(i).Value
             dgv.Rows(targetIndex).Cells(i).Value = temp
         Next
+        AddHandler Dgv1.CellValueChanged, AddressOf Dgv1_CellValueChanged
 
         Try
             If conn.State = ConnectionState.Open Then conn.Close()

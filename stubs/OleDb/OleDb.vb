@@ -206,64 +206,79 @@ Namespace Global.System.Data.OleDb
         End Sub
     End Class
 
+    ''' <summary>
+    ''' Reads all its rows when it is made and lets the SQLite statement go, so that an open reader
+    ''' keeps no lock on the file: under ACE a reader left open does not stop another connection
+    ''' from writing.
+    ''' </summary>
     Public Class OleDbDataReader
         Implements IDisposable
 
-        Private ReadOnly command As SqliteCommand
-        Private ReadOnly inner As SqliteDataReader
+        Private ReadOnly names As New List(Of String)
+        Private ReadOnly types As New List(Of Type)
+        Private ReadOnly rows As New Queue(Of Object())
+        Private current As Object()
         Private ReadOnly connection As OleDbConnection
 
         Friend Sub New(command As SqliteCommand, reader As SqliteDataReader, connection As OleDbConnection)
-            Me.command = command
-            inner = reader
+            For i As Integer = 0 To reader.FieldCount - 1
+                names.Add(reader.GetName(i))
+                types.Add(reader.GetFieldType(i))
+            Next
+            While reader.Read()
+                rows.Enqueue(Enumerable.Range(0, reader.FieldCount).Select(Function(i) reader.GetValue(i)).ToArray())
+            End While
+            reader.Dispose()
+            command.Dispose()
             Me.connection = connection
             connection.OpenReaders.Add(Me)
         End Sub
 
         Public Function Read() As Boolean
-            Return inner.Read()
+            If Not connection.OpenReaders.Contains(Me) Then Throw New InvalidOperationException("Invalid attempt to call Read when reader is closed.")
+            current = If(rows.Count > 0, rows.Dequeue(), Nothing)
+            Return current IsNot Nothing
         End Function
 
         Public ReadOnly Property FieldCount As Integer
             Get
-                Return inner.FieldCount
+                Return names.Count
             End Get
         End Property
 
         Public Function GetName(index As Integer) As String
-            Return inner.GetName(index)
+            Return names(index)
         End Function
 
         Public Function GetFieldType(index As Integer) As Type
-            Return inner.GetFieldType(index)
+            Return types(index)
         End Function
 
         Public Function GetValue(index As Integer) As Object
-            Return inner.GetValue(index)
+            Return current(index)
         End Function
 
         Public Function IsDBNull(index As Integer) As Boolean
-            Return inner.IsDBNull(index)
+            Return TypeOf current(index) Is DBNull
         End Function
 
         Default Public ReadOnly Property Item(index As Integer) As Object
             Get
-                Return inner.GetValue(index)
+                Return current(index)
             End Get
         End Property
 
         Default Public ReadOnly Property Item(name As String) As Object
             Get
-                For i As Integer = 0 To inner.FieldCount - 1
-                    If inner.GetName(i).Equals(name, StringComparison.OrdinalIgnoreCase) Then Return inner.GetValue(i)
+                For i As Integer = 0 To names.Count - 1
+                    If names(i).Equals(name, StringComparison.OrdinalIgnoreCase) Then Return current(i)
                 Next
                 Throw New IndexOutOfRangeException(name)
             End Get
         End Property
 
         Public Sub Close()
-            inner.Dispose()
-            command.Dispose()
+            rows.Clear()
             connection.OpenReaders.Remove(Me)
         End Sub
 
