@@ -128,6 +128,9 @@ Public Class frm_GPSummary
             otherCell.Value = grandOther.ToString()
             ' Swapping in a text box cell shows the grand "other" count as plain text, not a link.
             DataGridView1.Rows(totalRowIndex).Cells("Other") = otherCell
+            ' Mono's grid inserts the new cell beside the old one instead of replacing it; the old
+            ' link cell is dropped so Total stays in its column.
+            If DataGridView1.Rows(totalRowIndex).Cells.Count > DataGridView1.Columns.Count Then DataGridView1.Rows(totalRowIndex).Cells.RemoveAt(4)
 
             ' Style Grand Total row: Bold and Yellow background
             With DataGridView1.Rows(totalRowIndex).DefaultCellStyle
