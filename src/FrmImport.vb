@@ -617,11 +617,6 @@ Please Change your Side which are correct")
         conn1.Close()
     End Sub
 
-    Private Sub FrmImport_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
-        Me.Close()
-        MyBase.Dispose()
-    End Sub
-
     Private Sub FrmImport_Closing(sender As Object, e As CancelEventArgs) Handles Me.Closing
         MyBase.Dispose()
 

@@ -61,16 +61,17 @@ Public Class frm_Missing
 
             DataGridView1.DataSource = dt
 
-            ' Friendly headers
+            ' Friendly headers. The columns carry the database's names (acno, acpartno), which Mono's
+            ' grid matches by case.
             DataGridView1.Columns("SlNo").HeaderText = "Sl No"
-            DataGridView1.Columns("AcNo").HeaderText = "Ac No"
-            DataGridView1.Columns("AcPartNo").HeaderText = "Part No"
+            DataGridView1.Columns("acno").HeaderText = "Ac No"
+            DataGridView1.Columns("acpartno").HeaderText = "Part No"
             DataGridView1.Columns("MaxListNo").HeaderText = "Max(AcListNo)"
             DataGridView1.Columns("TotalVoters").HeaderText = "Total Voters"
 
             DataGridView1.Columns("SlNo").Width = 80
-            DataGridView1.Columns("AcNo").Width = 80
-            DataGridView1.Columns("AcPartNo").Width = 80
+            DataGridView1.Columns("acno").Width = 80
+            DataGridView1.Columns("acpartno").Width = 80
             DataGridView1.Columns("MaxListNo").Width = 100
             DataGridView1.Columns("TotalVoters").AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
 
@@ -117,8 +118,8 @@ Public Class frm_Missing
             For Each row As DataGridViewRow In DataGridView1.Rows
                 If row.IsNewRow Then Continue For
 
-                Dim acNo As Integer = If(IsDBNull(row.Cells("AcNo").Value), 0, Convert.ToInt32(row.Cells("AcNo").Value))
-                Dim partNo As Integer = If(IsDBNull(row.Cells("AcPartNo").Value), 0, Convert.ToInt32(row.Cells("AcPartNo").Value))
+                Dim acNo As Integer = If(IsDBNull(row.Cells("acno").Value), 0, Convert.ToInt32(row.Cells("acno").Value))
+                Dim partNo As Integer = If(IsDBNull(row.Cells("acpartno").Value), 0, Convert.ToInt32(row.Cells("acpartno").Value))
                 Dim maxListNo As Integer = If(IsDBNull(row.Cells("MaxListNo").Value), 0, Convert.ToInt32(row.Cells("MaxListNo").Value))
 
                 Dim foundRows As DataRow() = dtVoterlist.Select($"AcNo = {acNo} AND AcPartNo = {partNo}")
