@@ -296,7 +296,9 @@ Public Class FrmVoterList
         End If
 
         ' Application.Exit closes every open form, including the login form and MDI children, so
-        ' closing the main window ends the program.
+        ' closing the main window ends the program. Mono raises this event again from Exit, so the
+        ' handler is taken off first.
+        RemoveHandler MyBase.FormClosing, AddressOf FrmVoterList_FormClosing
         Application.Exit()
 
     End Sub

@@ -16,7 +16,7 @@ Public Class StartTests
                                    check.Stop()
                                    Dim login = Application.OpenForms.OfType(Of FrmLogin)().Single()
                                    seen = $"menus {main.MnuStrip1.Visible}, login {login.Visible} in main {login.MdiParent Is main}"
-                                   main.Dispose()
+                                   main.Close()
                                End Sub
         check.Start()
         ServeVersion("1.0.0")
