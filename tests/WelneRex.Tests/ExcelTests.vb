@@ -10,23 +10,6 @@ Public Class ExcelTests
 
     Private Shared ReadOnly Book As String = Path.Combine(Root, "acno.xlsx")
 
-    ''' <summary>
-    ''' Answers a file dialog with a path. Mono's file dialog takes its window's closing as Cancel
-    ''' unless its own button closed it, so its flag for that is set as the button does.
-    ''' </summary>
-    Private Shared Function ChooseFile(fileName As String) As Action(Of Form)
-        Const flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
-        Return Sub(f)
-                   Try
-                       Dim owner As FileDialog = f.GetType().GetField("owner", flags).GetValue(f)
-                       GetType(FileDialog).GetField("disable_form_closed_event", flags).SetValue(owner, True)
-                       owner.FileName = fileName
-                   Finally
-                       f.DialogResult = DialogResult.OK
-                   End Try
-               End Sub
-    End Function
-
     ''' <summary>Runs a category of voter entry's Run on the first area.</summary>
     Private Shared Sub Run(category As String)
         Dim entry = Forms.FrmVoterEntry
@@ -40,7 +23,7 @@ Public Class ExcelTests
         AddVoters(2, 1, "W")
         File.Delete(Book)
         LogIn().MnuWardList.PerformClick()
-        Answer(ChooseFile(Book), Ok)
+        Answer(Choose(Book), Ok)
         Run("Export Ac_No to XL")
         Dim rows As New List(Of String)
         Using wb As New XLWorkbook(Book)
@@ -58,7 +41,7 @@ Public Class ExcelTests
         AddVoters(1, 3)
         File.Delete(Book)
         LogIn().MnuWardList.PerformClick()
-        Answer(ChooseFile(Book), Ok, ChooseFile(Book), Ok)
+        Answer(Choose(Book), Ok, Choose(Book), Ok)
         Run("Export Ac_No to XL")
         Using wb As New XLWorkbook(Book)
             Dim ws = wb.Worksheet(1)

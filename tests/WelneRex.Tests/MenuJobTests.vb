@@ -8,19 +8,6 @@ Imports System.Reflection
 Public Class MenuJobTests
     Inherits UiTest
 
-    ''' <summary>
-    ''' Answers a file dialog as a user does: types the path in its file name box and clicks Open.
-    ''' (Mono's file dialog takes any other close for Cancel.)
-    ''' </summary>
-    Private Shared Function OpenFile(fileName As String) As Action(Of Form)
-        Return Sub(f)
-                   Dim flags = BindingFlags.NonPublic Or BindingFlags.Instance
-                   Dim owner = f.GetType().GetField("owner", flags).GetValue(f)
-                   CType(GetType(FileDialog).GetField("fileNameComboBox", flags).GetValue(owner), ComboBox).Text = fileName
-                   GetType(FileDialog).GetMethod("OnClickOpenSaveButton", flags).Invoke(owner, {Nothing, EventArgs.Empty})
-               End Sub
-    End Function
-
     <Test>
     Public Sub ChangeDataSourceCreatesThePanchayatSwitchesToItAndImportsAnotherDatabase()
         Dim main = LogIn()
@@ -42,7 +29,7 @@ Public Class MenuJobTests
         main.MnuChangeSource.PerformClick()
         gp = Forms.FrmCreateGP
         gp.CmbGP.Text = "Select"
-        Answer(Ok, Ok, OpenFile(DbFile), Ok)
+        Answer(Ok, Ok, Choose(DbFile), Ok)
         gp.BtnGP.PerformClick()
         gp.CmbGP.Text = "G3"
         gp.BtnGP.PerformClick()
@@ -212,7 +199,7 @@ Public Class MenuJobTests
         LogIn().MnuUpdateHouseNo.PerformClick()
         Dim form = Forms.FrmUpdateHouseNo
         form.RdoGp.Checked = True
-        Answer(OpenFile(DbFile))
+        Answer(Choose(DbFile))
         form.BtnBrowse.PerformClick()
         form.BtnUpdate.PerformClick()
         WaitFor(Function() form.LblMessage.Text = "122-902-2 - 100 % data is updated House No")

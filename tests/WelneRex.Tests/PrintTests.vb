@@ -70,8 +70,6 @@ Public Class PrintTests
     Public Sub PrintAdditionShowsTheAreasTickedBySelectWard()
         InPrint(Sub(p)
                     p.BtnSlctWard.PerformClick()
-                    ' The designer hides this button; it is shown here to reach its handler.
-                    p.BtnAddition.Visible = True
                     p.BtnAddition.PerformClick()
                 End Sub, ReadReport)
         StringAssert.EndsWith("ParamPrinter: Printer" & vbCrLf & "1 1 W1 S F R S M 30 1 1 IDW1 N Area 02 2 Ward B 2 Booth B", shown)

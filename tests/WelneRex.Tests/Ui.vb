@@ -90,6 +90,8 @@ Public MustInherit Class UiTest
                    If TypeOf owner Is FolderBrowserDialog Then
                        CType(owner, FolderBrowserDialog).SelectedPath = fileName
                    Else
+                       ' Mono's file dialog takes a close by other than its own button as Cancel.
+                       GetType(FileDialog).GetField("disable_form_closed_event", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(owner, True)
                        CType(owner, FileDialog).FileName = fileName
                    End If
                    f.DialogResult = DialogResult.OK
