@@ -617,6 +617,10 @@ Please Change your Side which are correct")
         conn1.Close()
     End Sub
 
+    Private Sub Button5_Click(sender As Object, e As EventArgs) Handles Button5.Click
+        Me.Close()
+    End Sub
+
     Private Sub FrmImport_Closing(sender As Object, e As CancelEventArgs) Handles Me.Closing
         MyBase.Dispose()
 

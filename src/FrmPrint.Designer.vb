@@ -256,6 +256,7 @@ Partial Class FrmPrint
         Me.BtnAddition.TabIndex = 20
         Me.BtnAddition.Text = "Print Addition"
         Me.BtnAddition.UseVisualStyleBackColor = True
+        Me.BtnAddition.Visible = False
         '
         'LblCheckBtn
         '

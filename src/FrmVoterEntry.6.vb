@@ -194,6 +194,19 @@ Partial Public Class FrmVoterEntry
     End Sub
 
     Private Sub BtnInsertAfter_Click(sender As Object, e As EventArgs) Handles BtnInsertAfter.Click
+        ' While an entry is pending, the caption set by Add or Insert After makes this button save
+        ' it first, as Save does, and then go on in the same mode.
+        Dim pending As String = BtnInsertAfter.Text
+        If pending = "Sa&ve & Add" OrElse pending = "Save & Insert" Then
+            Dim savedSlNo As Integer = CInt(TxtSlNo.Text)
+            BtnEAdd_Click(sender, e)
+            If pending = "Sa&ve & Add" Then
+                BtnEAdd_Click(sender, e)
+                Exit Sub
+            End If
+            ' The voter just saved becomes the chosen one, so the next goes in after it.
+            Load_Grid(savedSlNo)
+        End If
         ' A record counts as selected when either the voter name or the relation name is filled.
         If TxtNm.Text = "" AndAlso TxtrName.Text = "" Then
             MessageBox.Show("Cannot insert after a record. Please select one from the list first.", "Insert Warning", MessageBoxButtons.OK, MessageBoxIcon.Warning)

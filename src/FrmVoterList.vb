@@ -361,6 +361,11 @@ Public Class FrmVoterList
         FrmLogin.Show()
     End Sub
 
+    Private Sub MnuExit_Click(sender As Object, e As EventArgs) Handles MnuExit.Click
+        ' Closing the main window ends the program through FrmVoterList_FormClosing.
+        Me.Close()
+    End Sub
+
     Private Sub MnuSetting_Click(sender As Object, e As EventArgs) Handles MnuSetting.Click
 
     End Sub

@@ -131,6 +131,8 @@ Public Class MenuJobTests
         import.BtnImport2.PerformClick()
         Assert.AreEqual(0, import.Dgv1.Rows.Count)
         StringAssert.StartsWith("That you enter Ac_No or Part_not data doesn't Exist", Messages.Single())
+        import.Button5.PerformClick()
+        Assert.IsFalse(import.Visible)
     End Sub
 
     <Test>
@@ -249,12 +251,18 @@ Public Class MenuJobTests
         Assert.AreEqual("PartWise Total Voter - 5", missing.lblpartwisetotalvoter.Text)
         Assert.AreEqual("Total Voter - 6", missing.lbltotalvoterindatabase.Text)
         Dim listed As String = Nothing
+        Dim height As Integer
         Answer(Sub(f)
-                   listed = Cells(CType(f, FrmDup_Missing).Dgv1, 1, 2, 3)
+                   Dim found = CType(f, FrmDup_Missing)
+                   listed = Cells(found.Dgv1, 1, 2, 3)
+                   ' The window grows with the summary as it is typed in, and no further.
+                   WaitFor(Function() found.lblDetail.Text.EndsWith("Part No 2." & vbCrLf))
+                   height = found.Height
                    f.Close()
                End Sub)
         missing.btn_Search.PerformClick()
         Assert.AreEqual("122-1-3 122-1-4 122-2-2", listed)
+        Assert.Less(height, 600)
         CollectionAssert.AreEqual({"No valid numeric Ac_No entries found in 'area' table."}, Messages)
     End Sub
 

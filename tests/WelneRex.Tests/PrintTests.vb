@@ -67,15 +67,6 @@ Public Class PrintTests
     End Sub
 
     <Test>
-    Public Sub PrintAdditionShowsTheAreasTickedBySelectWard()
-        InPrint(Sub(p)
-                    p.BtnSlctWard.PerformClick()
-                    p.BtnAddition.PerformClick()
-                End Sub, ReadReport)
-        StringAssert.EndsWith("ParamPrinter: Printer" & vbCrLf & "1 1 W1 S F R S M 30 1 1 IDW1 N Area 02 2 Ward B 2 Booth B", shown)
-    End Sub
-
-    <Test>
     Public Sub PrintIndexCountsEachTickedAreasMenAndWomen()
         InPrint(Sub(p)
                     p.BtnSelectAll.PerformClick()

@@ -7,7 +7,7 @@ Public Class StartTests
     Inherits UiTest
 
     <Test>
-    Public Sub StartOpensTheMainWindowWithTheLoginShownAndTheMenusHidden()
+    Public Sub StartOpensTheMainWindowWithTheLoginShownAndTheMenusHiddenAndMenuExitEndsIt()
         Dim seen As String = Nothing
         Dim check As New Timer With {.Interval = 100}
         AddHandler check.Tick, Sub()
@@ -16,12 +16,14 @@ Public Class StartTests
                                    check.Stop()
                                    Dim login = Application.OpenForms.OfType(Of FrmLogin)().Single()
                                    seen = $"menus {main.MnuStrip1.Visible}, login {login.Visible} in main {login.MdiParent Is main}"
-                                   main.Close()
+                                   UiTest.LogIn().MnuExit.PerformClick()
+                                   seen &= $", open after Exit {main.Visible}"
+                                   If main.Visible Then main.Close()
                                End Sub
         check.Start()
         ServeVersion("1.0.0")
         MainApp.Main()
-        Assert.AreEqual("menus False, login True in main True", seen)
+        Assert.AreEqual("menus False, login True in main True, open after Exit False", seen)
     End Sub
 
     <Test>

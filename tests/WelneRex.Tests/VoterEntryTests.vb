@@ -96,6 +96,26 @@ Public Class VoterEntryTests
     End Sub
 
     <Test>
+    Public Sub SaveAndAddAndSaveAndInsertSaveTheTypedVoterAndGoOnInTheSameMode()
+        AddVoters(1, 3)
+        Dim entry = Open()
+        entry.BtnEAdd.PerformClick()
+        entry.TxtNm.Text = "A1"
+        entry.BtnInsertAfter.PerformClick()
+        Assert.AreEqual("5", entry.TxtSlNo.Text)
+        entry.TxtNm.Text = "A2"
+        entry.BtnEAdd.PerformClick()
+        ClickRow(entry, 0)
+        entry.BtnInsertAfter.PerformClick()
+        entry.TxtNm.Text = "I1"
+        entry.BtnInsertAfter.PerformClick()
+        Assert.AreEqual("3", entry.TxtSlNo.Text)
+        entry.TxtNm.Text = "I2"
+        entry.BtnEAdd.PerformClick()
+        Assert.AreEqual("1:V1 2:I1 3:I2 4:V2 5:V3 6:A1 7:A2", Names(1))
+    End Sub
+
+    <Test>
     Public Sub DeleteRemovesTheChosenVoterWhenAnsweredYes()
         AddVoters(1, 3)
         Dim entry = Open()
