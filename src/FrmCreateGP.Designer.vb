@@ -93,7 +93,7 @@ Partial Class FrmCreateGP
         '
         Me.BtnDistrict.Location = New System.Drawing.Point(301, 58)
         Me.BtnDistrict.Name = "BtnDistrict"
-        Me.BtnDistrict.Size = New System.Drawing.Size(53, 23)
+        Me.BtnDistrict.Size = New System.Drawing.Size(53, 27)
         Me.BtnDistrict.TabIndex = 1
         Me.BtnDistrict.Text = "New"
         Me.BtnDistrict.UseVisualStyleBackColor = True
@@ -102,7 +102,7 @@ Partial Class FrmCreateGP
         '
         Me.BtnBlock.Location = New System.Drawing.Point(301, 89)
         Me.BtnBlock.Name = "BtnBlock"
-        Me.BtnBlock.Size = New System.Drawing.Size(53, 23)
+        Me.BtnBlock.Size = New System.Drawing.Size(53, 27)
         Me.BtnBlock.TabIndex = 3
         Me.BtnBlock.Text = "New"
         Me.BtnBlock.UseVisualStyleBackColor = True
@@ -111,7 +111,7 @@ Partial Class FrmCreateGP
         '
         Me.BtnGP.Location = New System.Drawing.Point(301, 122)
         Me.BtnGP.Name = "BtnGP"
-        Me.BtnGP.Size = New System.Drawing.Size(53, 23)
+        Me.BtnGP.Size = New System.Drawing.Size(53, 27)
         Me.BtnGP.TabIndex = 5
         Me.BtnGP.Text = "New"
         Me.BtnGP.UseVisualStyleBackColor = True

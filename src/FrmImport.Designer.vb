@@ -183,7 +183,7 @@ Partial Class FrmImport
         Me.BtnImport1.Font = New System.Drawing.Font("Trebuchet MS", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.BtnImport1.Location = New System.Drawing.Point(170, 118)
         Me.BtnImport1.Name = "BtnImport1"
-        Me.BtnImport1.Size = New System.Drawing.Size(122, 27)
+        Me.BtnImport1.Size = New System.Drawing.Size(122, 30)
         Me.BtnImport1.TabIndex = 12
         Me.BtnImport1.Text = "Start Import"
         Me.BtnImport1.UseVisualStyleBackColor = True
@@ -459,6 +459,7 @@ Partial Class FrmImport
         Me.Dgv1.RowHeadersVisible = False
         DataGridViewCellStyle1.Font = New System.Drawing.Font("Trebuchet MS", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Dgv1.RowsDefaultCellStyle = DataGridViewCellStyle1
+        Me.Dgv1.RowTemplate.Height = 26
         Me.Dgv1.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.Dgv1.Size = New System.Drawing.Size(855, 257)
         Me.Dgv1.TabIndex = 93

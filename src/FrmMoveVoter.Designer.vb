@@ -77,7 +77,7 @@ Partial Class FrmMoveVoter
         '
         Me.BtnStartMark.Location = New System.Drawing.Point(387, 19)
         Me.BtnStartMark.Name = "BtnStartMark"
-        Me.BtnStartMark.Size = New System.Drawing.Size(75, 23)
+        Me.BtnStartMark.Size = New System.Drawing.Size(75, 27)
         Me.BtnStartMark.TabIndex = 2
         Me.BtnStartMark.Text = "Start Mark"
         Me.BtnStartMark.UseVisualStyleBackColor = True
@@ -106,6 +106,7 @@ Partial Class FrmMoveVoter
         Me.Dgv1.RowHeadersWidthSizeMode = System.Windows.Forms.DataGridViewRowHeadersWidthSizeMode.DisableResizing
         DataGridViewCellStyle1.Font = New System.Drawing.Font("AkrutiOriChandra-99", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Dgv1.RowsDefaultCellStyle = DataGridViewCellStyle1
+        Me.Dgv1.RowTemplate.Height = 26
         Me.Dgv1.Size = New System.Drawing.Size(664, 169)
         Me.Dgv1.TabIndex = 4
         '
@@ -114,7 +115,7 @@ Partial Class FrmMoveVoter
         Me.BtnEndMark.Enabled = False
         Me.BtnEndMark.Location = New System.Drawing.Point(486, 19)
         Me.BtnEndMark.Name = "BtnEndMark"
-        Me.BtnEndMark.Size = New System.Drawing.Size(75, 23)
+        Me.BtnEndMark.Size = New System.Drawing.Size(75, 27)
         Me.BtnEndMark.TabIndex = 5
         Me.BtnEndMark.Text = "End Mark"
         Me.BtnEndMark.UseVisualStyleBackColor = True
@@ -124,7 +125,7 @@ Partial Class FrmMoveVoter
         Me.BtnClearSelect.Enabled = False
         Me.BtnClearSelect.Location = New System.Drawing.Point(580, 20)
         Me.BtnClearSelect.Name = "BtnClearSelect"
-        Me.BtnClearSelect.Size = New System.Drawing.Size(95, 23)
+        Me.BtnClearSelect.Size = New System.Drawing.Size(95, 27)
         Me.BtnClearSelect.TabIndex = 6
         Me.BtnClearSelect.Text = "Clear Selection"
         Me.BtnClearSelect.UseVisualStyleBackColor = True
@@ -150,7 +151,7 @@ Partial Class FrmMoveVoter
         '
         Me.BtnGotoAcListNo1.Location = New System.Drawing.Point(601, 49)
         Me.BtnGotoAcListNo1.Name = "BtnGotoAcListNo1"
-        Me.BtnGotoAcListNo1.Size = New System.Drawing.Size(75, 23)
+        Me.BtnGotoAcListNo1.Size = New System.Drawing.Size(75, 27)
         Me.BtnGotoAcListNo1.TabIndex = 10
         Me.BtnGotoAcListNo1.Text = "AcList No"
         Me.BtnGotoAcListNo1.UseVisualStyleBackColor = True
@@ -159,7 +160,7 @@ Partial Class FrmMoveVoter
         '
         Me.BtnGotSlNo1.Location = New System.Drawing.Point(520, 49)
         Me.BtnGotSlNo1.Name = "BtnGotSlNo1"
-        Me.BtnGotSlNo1.Size = New System.Drawing.Size(75, 23)
+        Me.BtnGotSlNo1.Size = New System.Drawing.Size(75, 27)
         Me.BtnGotSlNo1.TabIndex = 9
         Me.BtnGotSlNo1.Text = "Go to Sl No."
         Me.BtnGotSlNo1.UseVisualStyleBackColor = True
@@ -168,7 +169,7 @@ Partial Class FrmMoveVoter
         '
         Me.BtnGotoAcListNo2.Location = New System.Drawing.Point(601, 290)
         Me.BtnGotoAcListNo2.Name = "BtnGotoAcListNo2"
-        Me.BtnGotoAcListNo2.Size = New System.Drawing.Size(75, 23)
+        Me.BtnGotoAcListNo2.Size = New System.Drawing.Size(75, 27)
         Me.BtnGotoAcListNo2.TabIndex = 21
         Me.BtnGotoAcListNo2.Text = "AcList No"
         Me.BtnGotoAcListNo2.UseVisualStyleBackColor = True
@@ -177,7 +178,7 @@ Partial Class FrmMoveVoter
         '
         Me.BtnGotoSlno2.Location = New System.Drawing.Point(522, 289)
         Me.BtnGotoSlno2.Name = "BtnGotoSlno2"
-        Me.BtnGotoSlno2.Size = New System.Drawing.Size(75, 23)
+        Me.BtnGotoSlno2.Size = New System.Drawing.Size(75, 27)
         Me.BtnGotoSlno2.TabIndex = 20
         Me.BtnGotoSlno2.Text = "Go to Sl No."
         Me.BtnGotoSlno2.UseVisualStyleBackColor = True
@@ -204,7 +205,7 @@ Partial Class FrmMoveVoter
         Me.BtnMove.Enabled = False
         Me.BtnMove.Location = New System.Drawing.Point(612, 260)
         Me.BtnMove.Name = "BtnMove"
-        Me.BtnMove.Size = New System.Drawing.Size(63, 23)
+        Me.BtnMove.Size = New System.Drawing.Size(63, 27)
         Me.BtnMove.TabIndex = 17
         Me.BtnMove.Text = "Move"
         Me.BtnMove.UseVisualStyleBackColor = True
@@ -225,6 +226,7 @@ Partial Class FrmMoveVoter
         Me.Dgv2.RowHeadersWidthSizeMode = System.Windows.Forms.DataGridViewRowHeadersWidthSizeMode.DisableResizing
         DataGridViewCellStyle2.Font = New System.Drawing.Font("AkrutiOriChandra-99", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Dgv2.RowsDefaultCellStyle = DataGridViewCellStyle2
+        Me.Dgv2.RowTemplate.Height = 26
         Me.Dgv2.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.Dgv2.Size = New System.Drawing.Size(664, 162)
         Me.Dgv2.TabIndex = 15
@@ -243,7 +245,7 @@ Partial Class FrmMoveVoter
         Me.BtnNew.Enabled = False
         Me.BtnNew.Location = New System.Drawing.Point(387, 259)
         Me.BtnNew.Name = "BtnNew"
-        Me.BtnNew.Size = New System.Drawing.Size(42, 23)
+        Me.BtnNew.Size = New System.Drawing.Size(42, 27)
         Me.BtnNew.TabIndex = 13
         Me.BtnNew.Text = "New"
         Me.BtnNew.UseVisualStyleBackColor = True

@@ -52,7 +52,7 @@ Partial Class FrmPrint
         '
         Me.BtnClear.Location = New System.Drawing.Point(255, 12)
         Me.BtnClear.Name = "BtnClear"
-        Me.BtnClear.Size = New System.Drawing.Size(63, 23)
+        Me.BtnClear.Size = New System.Drawing.Size(63, 27)
         Me.BtnClear.TabIndex = 0
         Me.BtnClear.Text = "Clear"
         Me.BtnClear.UseVisualStyleBackColor = True
@@ -61,7 +61,7 @@ Partial Class FrmPrint
         '
         Me.BtnSelectAll.Location = New System.Drawing.Point(324, 12)
         Me.BtnSelectAll.Name = "BtnSelectAll"
-        Me.BtnSelectAll.Size = New System.Drawing.Size(75, 23)
+        Me.BtnSelectAll.Size = New System.Drawing.Size(75, 27)
         Me.BtnSelectAll.TabIndex = 1
         Me.BtnSelectAll.Text = "Select All"
         Me.BtnSelectAll.UseVisualStyleBackColor = True
@@ -70,7 +70,7 @@ Partial Class FrmPrint
         '
         Me.BtnSlctWard.Location = New System.Drawing.Point(405, 12)
         Me.BtnSlctWard.Name = "BtnSlctWard"
-        Me.BtnSlctWard.Size = New System.Drawing.Size(75, 23)
+        Me.BtnSlctWard.Size = New System.Drawing.Size(75, 27)
         Me.BtnSlctWard.TabIndex = 2
         Me.BtnSlctWard.Text = "Select Ward"
         Me.BtnSlctWard.UseVisualStyleBackColor = True

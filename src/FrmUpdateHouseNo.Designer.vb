@@ -47,7 +47,7 @@ Partial Class FrmUpdateHouseNo
         '
         Me.BtnBrowse.Location = New System.Drawing.Point(310, 78)
         Me.BtnBrowse.Name = "BtnBrowse"
-        Me.BtnBrowse.Size = New System.Drawing.Size(74, 23)
+        Me.BtnBrowse.Size = New System.Drawing.Size(74, 27)
         Me.BtnBrowse.TabIndex = 1
         Me.BtnBrowse.Text = "Browse"
         Me.BtnBrowse.UseVisualStyleBackColor = True
@@ -101,7 +101,7 @@ Partial Class FrmUpdateHouseNo
         '
         Me.BtnUpdate.Location = New System.Drawing.Point(390, 78)
         Me.BtnUpdate.Name = "BtnUpdate"
-        Me.BtnUpdate.Size = New System.Drawing.Size(74, 23)
+        Me.BtnUpdate.Size = New System.Drawing.Size(74, 27)
         Me.BtnUpdate.TabIndex = 6
         Me.BtnUpdate.Text = "Update"
         Me.BtnUpdate.UseVisualStyleBackColor = True

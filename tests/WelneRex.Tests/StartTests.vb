@@ -51,4 +51,23 @@ Public Class StartTests
         Assert.IsTrue(login.Visible)
         Assert.IsFalse(main.MnuStrip1.Visible)
     End Sub
+
+    ''' <summary>
+    ''' Mono draws no text where it does not fit: the designers' fonts fall back to a taller one,
+    ''' and the forms scale their controls down to it. Seen here: a button shows its caption from
+    ''' 9 pixels above its font's height, a grid row its text from 6.
+    ''' </summary>
+    <Test>
+    Public Sub ButtonsAndGridRowsAreTallEnoughForTheirText()
+        Dim low As New List(Of String)
+        For Each f As Form In {Forms.FrmPrint, Forms.FrmCreateGP, Forms.FrmUpdateHouseNo, Forms.FrmImport, Forms.FrmMoveVoter}
+            f.Show()
+            For Each c In f.Controls.Cast(Of Control)()
+                If TypeOf c Is Button AndAlso c.Height < c.Font.Height + 9 Then low.Add(f.Name & "." & c.Name)
+                Dim grid = TryCast(c, DataGridView)
+                If grid IsNot Nothing AndAlso grid.RowTemplate.Height < If(grid.RowsDefaultCellStyle.Font, grid.Font).Height + 6 Then low.Add(f.Name & "." & c.Name)
+            Next
+        Next
+        Assert.IsEmpty(low, String.Join(" ", low))
+    End Sub
 End Class
