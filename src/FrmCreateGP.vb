@@ -33,9 +33,6 @@ Public Class FrmCreateGP
             DefaultName_Change()
             Dispose()
         End If
-        ' This runs after every click, so text rejected by the checks above is still written to
-        ' LastWork.txt.
-        SaveSelections()
     End Sub
 
     Private Sub ShowMessage(message As String, title As String)
@@ -142,8 +139,8 @@ Public Class FrmCreateGP
 
         Dim lastWorkFile = Path.Combine(Application.StartupPath, "LastWork.txt")
 
-        ' LastWork.txt must exist and hold at least two lines. Unlike DefaultName_Change, nothing
-        ' here checks for that.
+        ' The start writes LastWork.txt with placeholder lines when it is missing or short, so it
+        ' holds at least three.
         Dim lines = File.ReadAllLines(lastWorkFile)
 
         Dim gpPath As String = Path.Combine(currentDirectory, lines(0), lines(1))
@@ -219,10 +216,10 @@ Public Class FrmCreateGP
         ' reuse it.
         If Not File.Exists(Path.Combine(newPath, "voterlist_.accdb")) Then
             CopyVoterListFile(newPath)
+            ' A cancelled or rejected file choice copies nothing, and the form stays open.
+            If Not File.Exists(Path.Combine(newPath, "voterlist_.accdb")) Then Exit Sub
             SaveSelections()
             DefaultName_Change()
-            ' This runs even when the file choice was cancelled or rejected, because
-            ' CopyVoterListFile returns without telling the caller.
             Dispose()
         Else
             MessageBox.Show(Me, "Already have a database in " & CmbGP.Text & " GP" & vbCrLf & "Data Import and Data Source couldnot success !!!", "Failled", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -235,10 +232,8 @@ Public Class FrmCreateGP
 
         If String.IsNullOrEmpty(getPath) Then Exit Sub
 
-        ' The picked file is not copied itself. The file named exactly voterlist_.accdb in the
-        ' same folder is copied. For example, picking D:\x\voterlist_old.accdb copies
-        ' D:\x\voterlist_.accdb, and CopyFile throws if that file is absent.
-        Dim sourcePath As String = getPath & "\voterlist_.accdb"
+        ' The picked file itself is copied, under the name the panchayat database has.
+        Dim sourcePath As String = getPath
         Dim destinationPath As String = Path.Combine(newPath, "voterlist_.accdb")
         My.Computer.FileSystem.CopyFile(sourcePath, destinationPath)
 
@@ -270,30 +265,31 @@ Public Class FrmCreateGP
     End Sub
 
     Private Function fileAndExtensionChecking() As String
-        Dim fileDialog As New OpenFileDialog() With {
+        Using fileDialog As New OpenFileDialog() With {
             .Title = "Select a File",
             .Filter = "Access Files (*.accdb)|*.accdb|All Files (*.*)|*.*"
         }
 
-        If fileDialog.ShowDialog() = DialogResult.OK Then
-            Dim filePath As String = fileDialog.FileName
-            Dim folderPath As String = Path.GetDirectoryName(filePath)
-            Dim fileNameWithoutExtension As String = Path.GetFileNameWithoutExtension(filePath)
-            Dim fileExtension As String = Path.GetExtension(filePath)
+            If fileDialog.ShowDialog() = DialogResult.OK Then
+                Dim filePath As String = fileDialog.FileName
+                Dim folderPath As String = Path.GetDirectoryName(filePath)
+                Dim fileNameWithoutExtension As String = Path.GetFileNameWithoutExtension(filePath)
+                Dim fileExtension As String = Path.GetExtension(filePath)
 
-            Dim requiredStartString As String = "voterlist_"
-            Dim requiredExtension As String = ".accdb"
+                Dim requiredStartString As String = "voterlist_"
+                Dim requiredExtension As String = ".accdb"
 
-            Dim getFiles() As String = Directory.GetFiles(folderPath)
-            ' The name only has to contain voterlist_, case-sensitive, anywhere in it, so
-            ' old_voterlist_2.accdb passes. The extension check ignores case.
-            If fileNameWithoutExtension.Contains(requiredStartString) AndAlso fileExtension.Equals(requiredExtension, StringComparison.OrdinalIgnoreCase) Then
-                Return folderPath
-            Else
-                MessageBox.Show("The file does not exist or the file name does not match " & vbCrLf & "as per database 'voterlist_'", "File Not Found or Name Mismatch", MessageBoxButtons.OK, MessageBoxIcon.Warning)
-                Return String.Empty
+                Dim getFiles() As String = Directory.GetFiles(folderPath)
+                ' The name only has to contain voterlist_, case-sensitive, anywhere in it, so
+                ' old_voterlist_2.accdb passes. The extension check ignores case.
+                If fileNameWithoutExtension.Contains(requiredStartString) AndAlso fileExtension.Equals(requiredExtension, StringComparison.OrdinalIgnoreCase) Then
+                    Return filePath
+                Else
+                    MessageBox.Show("The file does not exist or the file name does not match " & vbCrLf & "as per database 'voterlist_'", "File Not Found or Name Mismatch", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                    Return String.Empty
+                End If
             End If
-        End If
+        End Using
 
         Return String.Empty
     End Function

@@ -188,6 +188,7 @@ Are you sure remove character automatic", "hi", MessageBoxButtons.YesNo)
                 TxtPartNo.ForeColor = Color.Red
             Else
                 NotifyIcon1.BalloonTipIcon = ToolTipIcon.Info
+                NotifyIcon1.Icon = SystemIcons.Information
                 NotifyIcon1.Visible = True
                 NotifyIcon1.Text = "VoterList 2022"
                 NotifyIcon1.BalloonTipTitle = "Part No Checking From Database"
@@ -319,9 +320,10 @@ Please Change your Side which are correct")
 
         Dim SplitData1 As String() = TxtAcNoPaste.Text.Split(",")
         ' An empty exclusion box is replaced by "0" so the inner loop always has an entry to
-        ' compare against. That entry yields "NotDup" for every serial above zero.
+        ' compare against. That entry yields "NotDup" for every serial above zero. With the
+        ' except box unchecked, the hidden exclusions are not used.
         If TxtExcept.Text = "" Then TxtExcept.Text = "0"
-        Dim SplitData2 As String() = TxtExcept.Text.Split(",")
+        Dim SplitData2 As String() = If(ChkExcept.Checked, TxtExcept.Text, "0").Split(",")
         Dim data1() As String
         Dim S1, S2 As Integer
         Dim data2() As String
@@ -500,9 +502,11 @@ Please Change your Side which are correct")
             End With
 
             ' Loop through rows
+            Dim firstSlNo As Integer = sl_no
             For i As Integer = 0 To Dgv1.RowCount - 1
                 ' A failed row is logged to error.txt and skipped. sl_no is not advanced, so the
                 ' rows that do succeed stay consecutive, and the transaction still commits them.
+                ' The message below counts only those.
                 Try
                     With cmd.Parameters
                         .Item(0).Value = LblAreaID.Text
@@ -542,7 +546,7 @@ Please Change your Side which are correct")
 
             transaction.Commit()
             conn.Close()
-            MessageBox.Show("Total " & Dgv1.RowCount & " data imported successfully", "Data Import", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show("Total " & (sl_no - firstSlNo) & " data imported successfully" & If(sl_no - firstSlNo < Dgv1.RowCount, vbCrLf & (Dgv1.RowCount - (sl_no - firstSlNo)) & " failed, see error.txt", ""), "Data Import", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Me.Close()
             FrmVoterEntry.LoadText2()
 

@@ -22,6 +22,8 @@ Public Class FrmPrint
     Dim conn As OleDbConnection = New OleDbConnection("Provider = Microsoft.ACE.OLEDB.12.0; Data Source =" & dbPath & "\voterlist_.accdb;Persist Security Info=False;")
 
     Private Sub BtnPrintVoterList_Click(sender As Object, e As EventArgs) Handles BtnPrintVoterList.Click
+        ' Sets back the mode flag that Print Addition leaves.
+        LblCheckBtn.Text = "Nothing"
         Dgv_SelectionIndex()
     End Sub
 
@@ -71,9 +73,10 @@ Public Class FrmPrint
 
             ' The rows are ordered by slno first, so when several areas are selected their voters
             ' interleave instead of being grouped by area. The areaid alias gives the report one
-            ' unqualified areaid column even though both joined tables carry it.
+            ' unqualified areaid column even though both joined tables carry it. Print Addition
+            ' takes only the voters whose status is Addition.
             Dim Adp As New OleDbDataAdapter("Select voterlist.*, area.*, voterlist.areaid AS areaid" & vbCrLf &
-                                           "FROM area INNER JOIN voterlist ON area.AREAID = voterlist.areaid where voterlist.areaid in(" & areaIdMarkers & ") order by voterlist.slno, voterlist.StatusType ", conn)
+                                           "FROM area INNER JOIN voterlist ON area.AREAID = voterlist.areaid where voterlist.areaid in(" & areaIdMarkers & ")" & If(LblCheckBtn.Text = "Print Addition", " and voterlist.StatusType='A'", "") & " order by voterlist.slno, voterlist.StatusType ", conn)
             For Each id As String In areaIdValues
                 Adp.SelectCommand.Parameters.AddWithValue("?", id)
             Next
@@ -1306,8 +1309,8 @@ Public Class FrmPrint
     End Sub
 
     ''' <summary>
-    ''' Sets the mode flag that old_VoterList, PrintMergedReport and PrintSingleArea compare
-    ''' against; nothing shown here sets it back.
+    ''' Sets the mode flag that Dgv_SelectionIndex, old_VoterList, PrintMergedReport and
+    ''' PrintSingleArea compare against; Print Voter List sets it back.
     ''' </summary>
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles BtnAddition.Click
         LblCheckBtn.Text = "Print Addition"

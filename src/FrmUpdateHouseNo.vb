@@ -22,10 +22,9 @@ Public Class FrmUpdateHouseNo
             Fbd1.SelectedPath = "C:\Election\"
             If Fbd1.ShowDialog() = Windows.Forms.DialogResult.OK Then
                 TxtBrowseFolder.Text = Fbd1.SelectedPath
+                ' A cancelled dialog leaves the list as it was.
+                Load_Files()
             End If
-            ' This runs even when the dialog is cancelled, listing whatever path the text box
-            ' already holds.
-            Load_Files()
         ElseIf RdoGp.Checked = True Then
             Opd1.InitialDirectory = "C:\Election\"
             Opd1.Title = "Open a GP Database File"
@@ -33,9 +32,8 @@ Public Class FrmUpdateHouseNo
 
             If (Opd1.ShowDialog() = Windows.Forms.DialogResult.OK) Then
                 TxtBrowseFolder.Text = Opd1.FileName
-
+                Load_Files()
             End If
-            Load_Files()
         End If
     End Sub
 
@@ -89,12 +87,15 @@ Public Class FrmUpdateHouseNo
         Dim i As Integer = 0
         UpdateLabel("House No Update is Processing Now.....")
         For Each row As DataGridViewRow In Dgv1.Rows
-            If RdoBlock.Checked = True Then
-                ' i follows the For Each so the cells are read from the current row.
-                currentFile = TxtBrowseFolder.Text & "\" & Dgv1.Rows(i).Cells(0).Value.ToString & "\" & Dgv1.Rows(i).Cells(1).Value.ToString
-            ElseIf RdoGp.Checked = True Then
-                currentFile = TxtBrowseFolder.Text
-            End If
+            ' The controls are read on the UI thread that owns them.
+            Invoke(Sub()
+                       If RdoBlock.Checked = True Then
+                           ' i follows the For Each so the cells are read from the current row.
+                           currentFile = TxtBrowseFolder.Text & "\" & Dgv1.Rows(i).Cells(0).Value.ToString & "\" & Dgv1.Rows(i).Cells(1).Value.ToString
+                       ElseIf RdoGp.Checked = True Then
+                           currentFile = TxtBrowseFolder.Text
+                       End If
+                   End Sub)
             UpdateLabel("Getting File Name.....")
             UpdateLabel(currentFile)
             System.Threading.Thread.Sleep(1000)
@@ -157,6 +158,10 @@ Public Class FrmUpdateHouseNo
                     j += 1
                 Next
             Next
+            ' The file is done, so its reader and both connections are let go.
+            dr.Close()
+            con1.Close()
+            conn.Close()
             i += 1
         Next
     End Sub

@@ -101,6 +101,7 @@ Partial Public Class FrmVoterEntry
 
         Catch ex As Exception
             File.AppendAllText(Path.Combine(Application.StartupPath, "error.txt"), ex.Message & Environment.NewLine)
+            MsgBox("Error loading data: " & ex.Message)
         Finally
             ' The connection is closed here even if it was already open before this call.
             If conn.State = ConnectionState.Open Then conn.Close()

@@ -63,8 +63,8 @@ Partial Public Class FrmVoterEntry
             End If
 
             ' Selection is restored by row position, not by slno. Rows added above it shift which
-            ' voter ends up selected.
-            If selectedRowIndex >= 0 AndAlso selectedRowIndex < Dgv1.RowCount Then
+            ' voter ends up selected. A scroll to the last row keeps that row selected.
+            If Not scrollToLast AndAlso selectedRowIndex >= 0 AndAlso selectedRowIndex < Dgv1.RowCount Then
                 Dgv1.ClearSelection()
                 Dgv1.Rows(selectedRowIndex).Selected = True
             End If
@@ -80,11 +80,14 @@ Partial Public Class FrmVoterEntry
         Finally
             conn.Close()
             Dgv1.AllowUserToOrderColumns = False ' Disable column rearrangement
-            Dgv1.Columns(5).ReadOnly = False
-            Dgv1.Columns(6).ReadOnly = False
-            ' The light yellow tint marks the two editable columns.
-            Dgv1.Columns(5).DefaultCellStyle.BackColor = Color.LightYellow
-            Dgv1.Columns(6).DefaultCellStyle.BackColor = Color.LightYellow
+            ' A load that failed before the columns came has none to set.
+            If Dgv1.ColumnCount > 6 Then
+                Dgv1.Columns(5).ReadOnly = False
+                Dgv1.Columns(6).ReadOnly = False
+                ' The light yellow tint marks the two editable columns.
+                Dgv1.Columns(5).DefaultCellStyle.BackColor = Color.LightYellow
+                Dgv1.Columns(6).DefaultCellStyle.BackColor = Color.LightYellow
+            End If
         End Try
     End Sub
 
@@ -215,9 +218,8 @@ Partial Public Class FrmVoterEntry
         ' Show the FrmImport form
         FrmImport.TxtAreaName.Text = CmbAreaName.Text
         FrmImport.LblAreaID.Text = LblAreaID.Text
-        ' Passes the serial number from column 0 of the current row, or "0" when the grid is
-        ' empty.
-        FrmImport.TxtImport1stSlNo.Text = If(Dgv1.Rows.Count > 0, Dgv1(0, Dgv1.CurrentRow.Index).Value.ToString(), "0")
+        ' Passes the serial number from column 0 of the current row, or "0" when there is none.
+        FrmImport.TxtImport1stSlNo.Text = If(Dgv1.CurrentRow IsNot Nothing, Dgv1(0, Dgv1.CurrentRow.Index).Value.ToString(), "0")
         FrmImport.ShowDialog()
     End Sub
 #End Region
@@ -258,8 +260,10 @@ Partial Public Class FrmVoterEntry
                 End Using
             End Using
         Catch ex As Exception
-            ' Log errors to a file
+            ' Log errors to a file, tell the user, and keep the grid of the area shown before.
             IO.File.AppendAllText(Application.StartupPath & "\error.txt", ex.Message & Environment.NewLine)
+            MsgBox("Error: " & ex.Message)
+            Exit Sub
         Finally
             conn.Close()
         End Try
@@ -342,8 +346,8 @@ Partial Public Class FrmVoterEntry
             Dim updateQuery As String = ""
 
             If BtnEAdd.Text = "&Save" Then
-                ' Stays Nothing when the status text is none of the three. The update then writes
-                ' "" and the insert passes Nothing.
+                ' Stays Nothing when the status text is none of the three; both the update and the
+                ' insert then write "".
                 Dim StatusType As String = Nothing
 
                 ' Determine StatusType based on CmbStatus.Text
@@ -389,7 +393,7 @@ Partial Public Class FrmVoterEntry
                         ' unlike the update. newslno gets the same value as slno.
                         Dim parameters() As String = {LblAreaID.Text, TxtSlNo.Text, TxtHousNo.Text, TxtSlNo.Text, TxtNm.Text,
                                 TxtsurName.Text, CmbrType.Text, TxtrName.Text, TxtrSurname.Text, TxtAge.Text, CmbSex.Text, TxtAcNo.Text,
-                                TxtEpicNo.Text, StatusType, TxtAcPartNo.Text, LblAC_no.Text}
+                                TxtEpicNo.Text, If(StatusType, ""), TxtAcPartNo.Text, LblAC_no.Text}
 
                         For Each param As String In parameters
                             cmd.Parameters.AddWithValue("?", param)
@@ -489,6 +493,7 @@ Partial Public Class FrmVoterEntry
                 Dim areaName = readers("NAM").ToString()
                 FrmArea.TxtAreaNm.Text = areaName
             End If
+            readers.Close()
             ' Runs even when no area row matched, leaving the fields empty but enabled.
             FrmArea_TextEnable()
             With FrmArea

@@ -349,6 +349,7 @@ Partial Public Class FrmVoterEntry
         Catch ex As Exception
             System.IO.File.AppendAllText(IO.Path.Combine(Application.StartupPath, "error.txt"), ex.Message & Environment.NewLine)
             MessageBox.Show("Error during export: " & ex.Message, "Export Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            conn.Close()
 
         Finally
             ' Release COM objects

@@ -54,7 +54,7 @@ Partial Public Class FrmVoterEntry
             ' serial i to the row matched by i + 1. With selected serial 5 and 9 rows left, i goes
             ' 4 to 10.
             For i As Integer = (newSlno - 1) To oldSlno 'Update the slno of only after the inserted rows
-                Dim query As String = "UPDATE voterlist SET slno=@NewSlNo WHERE areaid=@AreaID AND newslno=@OldSlNo"
+                Dim query As String = "UPDATE voterlist SET slno=@NewSlNo WHERE areaid=@AreaID AND slno=@OldSlNo"
 
                 Using updateCmd As New OleDbCommand(query, conn)
                     updateCmd.Parameters.AddWithValue("@NewSlNo", i)

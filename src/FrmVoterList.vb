@@ -5,8 +5,8 @@ Public Class FrmVoterList
     Dim dt As New DataTable
     Dim filepath As String = Application.StartupPath & "\" & "LastWork.txt"
     ''' <summary>
-    ''' Field initializers read LastWork.txt when the form is built, so a missing file, or one with
-    ''' fewer than three lines, stops the main window from being created.
+    ''' Field initializers read LastWork.txt when the form is built; the start writes the file
+    ''' with placeholder lines when it is missing or holds fewer than three.
     ''' </summary>
     Dim line As String() = System.IO.File.ReadAllLines(filepath)
     ''' <summary>
@@ -94,7 +94,9 @@ Public Class FrmVoterList
 
     Private Sub MnuReplace_Click(sender As Object, e As EventArgs) Handles MnuReplace.Click
 
-        ' A Thread can be started only once, so every click needs a fresh one.
+        ' A Thread can be started only once, so every click needs a fresh one. A click while a
+        ' conversion still runs is ignored, as both would share the connection and the file.
+        If myThread.IsAlive Then Exit Sub
         myThread = New Thread(AddressOf Replace_Font)
         myThread.Start()
 
@@ -150,7 +152,7 @@ Public Class FrmVoterList
                 NotifyIcon1.ShowBalloonTip(3000)
                 NotifyIcon1.Visible = True
                 NotifyIcon1.ShowBalloonTip(3000)
-                NotifyIcon1.Dispose()
+                NotifyIcon1.Visible = False
 
                 Dim pattern As String = con.GetValue(1).ToString
                 Dim replacement As String = con.GetValue(2).ToString
@@ -162,21 +164,8 @@ Public Class FrmVoterList
 
 
                         If Not IsDBNull(dRow(col)) Then
-                            Dim characters As Char() = dRow(col).ToString().ToCharArray()
-                            Dim count1 As Integer = dRow(col).ToString.Length
-                            Dim txt As String = Nothing
-                            For i = 0 To count1 - 1
-                                ' The Char is compared as a one-character string, so only a
-                                ' pattern of exactly one character can match. The replacement is
-                                ' stored back as a single Char.
-                                If characters(i) = pattern Then
-                                    characters(i) = replacement
-                                End If
-                            Next
-                            For j = 0 To characters.Length - 1
-                                txt = txt & characters(j) 'to get joined string
-                            Next
-                            dRow(col) = txt 'paste joined string in table cell
+                            ' The whole pattern is replaced, whatever its length.
+                            dRow(col) = dRow(col).ToString().Replace(pattern, replacement)
                         End If
 
                     Next
@@ -199,7 +188,7 @@ Public Class FrmVoterList
             NotifyIcon1.ShowBalloonTip(3000)
             NotifyIcon1.Visible = True
             NotifyIcon1.ShowBalloonTip(3000)
-            NotifyIcon1.Dispose()
+            NotifyIcon1.Visible = False
         Catch ex As Exception
             MsgBox(ex.Message)
             ' Each failure appends its message as one line to error.txt in the startup folder.
@@ -212,7 +201,7 @@ Public Class FrmVoterList
             NotifyIcon1.ShowBalloonTip(3000)
             NotifyIcon1.Visible = True
             NotifyIcon1.ShowBalloonTip(3000)
-            NotifyIcon1.Dispose()
+            NotifyIcon1.Visible = False
             con1.Close()
         End Try
     End Sub
@@ -237,7 +226,7 @@ Public Class FrmVoterList
             NotifyIcon1.ShowBalloonTip(3000)
             NotifyIcon1.Visible = True
             NotifyIcon1.ShowBalloonTip(3000)
-            NotifyIcon1.Dispose()
+            NotifyIcon1.Visible = False
             Dim count As Integer = 0
             Dim count2 As Integer = 0
             Dim str As String
@@ -271,7 +260,7 @@ Public Class FrmVoterList
             NotifyIcon1.ShowBalloonTip(3000)
             NotifyIcon1.Visible = True
             NotifyIcon1.ShowBalloonTip(3000)
-            NotifyIcon1.Dispose()
+            NotifyIcon1.Visible = False
         Catch ex As Exception
             MsgBox(ex.Message)
             IO.File.AppendAllText(IO.Path.Combine(Application.StartupPath, "error.txt"), ex.Message & Environment.NewLine)
@@ -283,8 +272,9 @@ Public Class FrmVoterList
             NotifyIcon1.ShowBalloonTip(3000)
             NotifyIcon1.Visible = True
             NotifyIcon1.ShowBalloonTip(3000)
-            NotifyIcon1.Dispose()
+            NotifyIcon1.Visible = False
             My_Connection.con.Close()
+            con1.Close()
 
 
         End Try

@@ -92,6 +92,7 @@ Partial Public Class FrmVoterEntry
             Catch ex As Exception
                 File.AppendAllText(Path.Combine(Application.StartupPath, "error.txt"), ex.Message & Environment.NewLine)
                 MsgBox("Export failed: " & ex.Message, MsgBoxStyle.Critical)
+                conn.Close()
             End Try
         End If
     End Sub
@@ -396,7 +397,8 @@ Partial Public Class FrmVoterEntry
             Using Da As New OleDb.OleDbDataAdapter(query, Conn)
                 Dim dt As New DataTable()
                 Da.Fill(dt)
-                Return dt.Rows.Count = 0
+                ' MAX always gives one row; it holds Null when the table is empty.
+                Return IsDBNull(dt.Rows(0)(0))
             End Using
         Catch ex As Exception
             File.AppendAllText(Path.Combine(Application.StartupPath, "error.txt"), ex.Message & Environment.NewLine)

@@ -13,16 +13,24 @@ Module MainApp
                 Dim result = MsgBox("Update available. Download and install now?", MsgBoxStyle.YesNo)
                 If result = MsgBoxResult.Yes Then
                     ' End exits the process at once, before the main window below is created.
-                    Process.Start("Updater.exe")
+                    Process.Start(IO.Path.Combine(Application.StartupPath, "Updater.exe"))
                     End
                 End If
             End If
 
         Catch ex As Exception
-            System.IO.File.AppendAllText(IO.Path.Combine(Application.StartupPath, "error.txt"), ex.Message & Environment.NewLine)
+            ' A log that cannot be written does not stop the failure being shown.
+            Try
+                System.IO.File.AppendAllText(IO.Path.Combine(Application.StartupPath, "error.txt"), ex.Message & Environment.NewLine)
+            Catch
+            End Try
             MsgBox("Update check failed: " & ex.Message)
         End Try
 
+        ' Every screen reads the data source from the first three lines of LastWork.txt; a missing or
+        ' short file gets the placeholder lines the program ships with.
+        Dim lastWork As String = IO.Path.Combine(Application.StartupPath, "LastWork.txt")
+        If Not IO.File.Exists(lastWork) OrElse IO.File.ReadAllLines(lastWork).Length < 3 Then IO.File.WriteAllLines(lastWork, {"Select", "Select", "Select"})
         Application.Run(FrmVoterList)
     End Sub
 End Module

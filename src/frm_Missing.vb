@@ -199,6 +199,8 @@ Public Class frm_Missing
             ' ShowDialog blocks until the result form closes, so the Finally closing conn runs
             ' only after that.
             missingForm.ShowDialog()
+            typeTimer.Dispose()
+            missingForm.Dispose()
         Catch ex As Exception
             MessageBox.Show("Error: " & ex.Message)
         Finally

@@ -23,6 +23,7 @@ Public Class frm_PageSummary
 
         ' Totals are summed before the TOTAL row is added, so it is not counted in itself.
         Dim result As List(Of PageCountResult) = LoadWardDataAndCalculatePages(conn)
+        conn.Close()
 
         ' Calculate the totals for full pages, half pages, and voters
         Dim totalFullPages As Integer = result.Sum(Function(r) r.FullPages)

@@ -112,7 +112,9 @@ Public Class frm_Sync
     Private Sub SendEmailWithAttachments(emailTo As String, subject As String, body As String, attachments As List(Of String))
         Try
             btn_Sync.Enabled = False
-            ' Create a new email
+            ' Create a new email; the last one and its client are let go first.
+            email.Dispose()
+            smtpServer.Dispose()
             email = New Net.Mail.MailMessage()
             email.From = New System.Net.Mail.MailAddress("backup.sender@mail.example", "Backup Sender For EllaTor")
             email.To.Add(emailTo)
@@ -198,7 +200,8 @@ Public Class frm_Sync
             lbl_Message.Visible = True
             lbl_Message.Text = "An error occurred. Check logs for details."
         Finally
-            btn_Sync.Enabled = True
+            ' A send under way keeps the button off until RunWorkerCompleted.
+            btn_Sync.Enabled = Not bgWorker.IsBusy
         End Try
 
     End Sub
@@ -250,8 +253,9 @@ Public Class frm_Sync
     End Function
     Private Sub bgWorker_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles bgWorker.RunWorkerCompleted
 
-        ' Nothing counts as success here, because DoWork sets Result only in its Catch.
-        If e.Result IsNot Nothing AndAlso Not CBool(e.Result) Then
+        ' Nothing counts as success here, because DoWork sets Result only in its Catch. An
+        ' exception that left DoWork is a failure too, and then Result cannot be read.
+        If e.Error IsNot Nothing OrElse (e.Result IsNot Nothing AndAlso Not CBool(e.Result)) Then
             lbl_Message.Text = "Sync failed. Check logs for details."
             ProgressBar1.Visible = False
             btn_Sync.Enabled = True

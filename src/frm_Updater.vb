@@ -32,8 +32,12 @@ Public Class frm_Updater
                 Return (reply.Status = IPStatus.Success)
             End Using
         Catch ex As Exception
-            File.AppendAllText(System.IO.Path.Combine(Application.StartupPath, "error.txt"),
+            ' A log that cannot be written does not stop the form opening.
+            Try
+                File.AppendAllText(System.IO.Path.Combine(Application.StartupPath, "error.txt"),
                                          ex.Message & Environment.NewLine)
+            Catch
+            End Try
             Return False
         End Try
     End Function
@@ -54,10 +58,11 @@ Public Class frm_Updater
 
         Try
             ' Use WebClient to download the version from GitHub
-            Dim webClient As New WebClient()
-
-            ' Trimmed like the local value so a trailing newline does not count as a difference.
-            Dim latestVersion As String = webClient.DownloadString(githubVersionUrl).Trim()
+            Dim latestVersion As String
+            Using webClient As New WebClient()
+                ' Trimmed like the local value so a trailing newline does not count as a difference.
+                latestVersion = webClient.DownloadString(githubVersionUrl).Trim()
+            End Using
 
             ' Compare the local and remote versions
             If latestVersion <> currentVersion Then
@@ -80,10 +85,11 @@ Public Class frm_Updater
             Dim batFilePath As String = IO.Path.Combine(Application.StartupPath, "run_updater.bat")
 
             ' The batch waits 2 seconds before starting Updater.exe, so this process can exit
-            ' first; the empty quotes are the window title that start expects.
+            ' first; the empty quotes are the window title that start expects. Updater.exe is
+            ' named by its full path, as the current folder may be another.
             Dim batContent As String = "@echo off" & Environment.NewLine &
                                "timeout /t 2 >nul" & Environment.NewLine &
-                               "start """" ""Updater.exe""" & Environment.NewLine
+                               "start """" """ & IO.Path.Combine(Application.StartupPath, "Updater.exe") & """" & Environment.NewLine
 
             ' Rewritten on every click, so the file always holds this content.
             File.WriteAllText(batFilePath, batContent)

@@ -4,7 +4,8 @@
 ' Mono.Data.Sqlite. The .accdb files they open are SQLite files made from the SQL text in src/Data.
 ' Only what the program calls is here, and it keeps the ACE rules the program relies on:
 ' the Data Source file must exist, Open on an open connection throws, each ? and each @name
-' takes the next parameter in the order they were added, and the Access SQL of the program's
+' takes the next parameter in the order they were added, a parameter without a value is refused,
+' one typed Integer takes only a number, and the Access SQL of the program's
 ' statements (& joins, TOP n, DELETE *, a bare name in a VALUES list, VAL, IsNumeric, UCASE)
 ' is rewritten for SQLite.
 Imports System.Data.Common
@@ -180,7 +181,12 @@ Namespace Global.System.Data.OleDb
             Dim command As New SqliteCommand(AccessSql.ToSqlite(CommandText, placeholders), Connection.Inner)
             If placeholders > Parameters.Count Then Throw New InvalidOperationException("No value given for one or more required parameters.")
             For i As Integer = 0 To placeholders - 1
-                command.Parameters.Add(New SqliteParameter With {.Value = If(Parameters(i).Value, DBNull.Value)})
+                ' As under ACE, a parameter with no value (Nothing, not DBNull) is refused, and one
+                ' typed Integer is converted, so text that is no number fails.
+                Dim value As Object = Parameters(i).Value
+                If value Is Nothing Then Throw New InvalidOperationException($"Parameter {Parameters(i).ParameterName} has no default value.")
+                If Parameters(i).OleDbType = OleDbType.Integer AndAlso Not IsDBNull(value) Then value = Convert.ToInt32(value)
+                command.Parameters.Add(New SqliteParameter With {.Value = value})
             Next
             Return command
         End Function

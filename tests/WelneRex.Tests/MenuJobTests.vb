@@ -26,13 +26,20 @@ Public Class MenuJobTests
         Assert.AreEqual("D2 - B2 - G2", main.Text)
 
         Sql("INSERT INTO area (AREAID, NAM) VALUES (2, 'Imported')")
+        ' The picked file itself is copied, whatever else its name holds.
+        Dim picked = Path.Combine(Root, "Election", "old", "voterlist_old.accdb")
+        Directory.CreateDirectory(Path.GetDirectoryName(picked))
+        File.Move(DbFile, picked)
         main.MnuChangeSource.PerformClick()
         gp = Forms.FrmCreateGP
         gp.CmbGP.Text = "Select"
-        Answer(Ok, Ok, Choose(DbFile), Ok)
+        Answer(Ok, Ok, Press(DialogResult.Cancel), Choose(picked), Ok)
         gp.BtnGP.PerformClick()
         gp.CmbGP.Text = "G3"
         gp.BtnGP.PerformClick()
+        gp.btn_Import.PerformClick()
+        Assert.IsFalse(gp.IsDisposed, "a cancelled choice keeps the form open")
+        CollectionAssert.AreEqual({"D2", "B2", "G2"}, File.ReadAllLines(Path.Combine(Root, "LastWork.txt")))
         gp.btn_Import.PerformClick()
         Assert.AreEqual("Imported", SqlOn(Path.Combine(Root, "Election", "D2", "B2", "G3", "voterlist_.accdb"), "SELECT NAM FROM area WHERE AREAID = 2"))
         Assert.AreEqual("D2 - B2 - G3", main.Text)
@@ -49,6 +56,7 @@ Public Class MenuJobTests
         Answer(Ok, Ok, Ok)
         gp.CmbGP.Text = "Nowhere"
         gp.BtnChangeSource.PerformClick()
+        CollectionAssert.AreEqual({"Dist", "Blk", "Gp"}, File.ReadAllLines(Path.Combine(Root, "LastWork.txt")))
         gp.CmbGP.Text = "Gp"
         gp.btn_Import.PerformClick()
         gp.BtnChangeSource.PerformClick()
@@ -106,7 +114,13 @@ Public Class MenuJobTests
         entry.BtnImport.PerformClick()
         Assert.AreEqual("1:V1 2:R7 3:R8 4:V2 5:R1 6:R4 7:R5 8:R9", Names(1))
         Assert.AreEqual("H7 F 40 7 901 122 E7", Sql("SELECT houseno || ' ' || sex || ' ' || age || ' ' || aclistno || ' ' || acpartno || ' ' || acno || ' ' || idcard_no FROM voterlist WHERE nm = 'R7'"))
-        CollectionAssert.AreEqual({"Total 4 data imported successfully", "Total 2 data imported successfully"}, Messages)
+        ' A roll row whose age is too big for a number field is not imported; the message counts it apart.
+        SqlOn(Roll, "UPDATE Main SET age = 99999999999 WHERE AC_no = 122 AND Part_No = 901 AND sl_no_in_part = 10")
+        Answer(Sub(f) ImportRows(f, "6,10", "", "Append at Bottom"), Ok)
+        entry.BtnImport.PerformClick()
+        Assert.AreEqual("1:V1 2:R7 3:R8 4:V2 5:R1 6:R4 7:R5 8:R9 9:R6", Names(1))
+        CollectionAssert.AreEqual({"Total 4 data imported successfully", "Total 2 data imported successfully",
+            "Total 1 data imported successfully" & vbCrLf & "1 failed, see error.txt"}, Messages)
     End Sub
 
     <Test>
@@ -141,7 +155,11 @@ Public Class MenuJobTests
         Dim import = Forms.FrmImport
         import.Show()
         Assert.AreEqual("1 2 3", ListRows(import, "3,1-3", ""))
+        import.ChkExcept.Checked = True
         Assert.AreEqual("2 5", ListRows(import, "1-6", "1,3-4,6"))
+        ' Unchecking the except box hides the exceptions and leaves them out.
+        import.ChkExcept.Checked = False
+        Assert.AreEqual("1 2 3", ListRows(import, "1-3", "2"))
         Answer(Ok)
         Assert.AreEqual("2", ListRows(import, "2,", ""))
         StringAssert.StartsWith("System.InvalidCastException", Messages.Single())
@@ -182,8 +200,12 @@ Public Class MenuJobTests
         File.WriteAllText(text, "abx, xa")
         Try
             Answer(Ok)
+            ' A second click while the conversion runs starts no second one.
             LogIn().MnuReplace.PerformClick()
+            Forms.FrmVoterList.MnuReplace.PerformClick()
             WaitFor(Function() Messages.Count > 0)
+            Threading.Thread.Sleep(1500)
+            Application.DoEvents()
             Assert.AreEqual("ccyz, yzc", File.ReadAllText(text))
             CollectionAssert.AreEqual({"Convertion Sucess"}, Messages)
         Finally
@@ -200,6 +222,10 @@ Public Class MenuJobTests
         Answer(Yes)
         LogIn().MnuUpdateHouseNo.PerformClick()
         Dim form = Forms.FrmUpdateHouseNo
+        ' A cancelled folder choice with no path yet lists nothing.
+        form.RdoBlock.Checked = True
+        Answer(Press(DialogResult.Cancel))
+        form.BtnBrowse.PerformClick()
         form.RdoGp.Checked = True
         Answer(Choose(DbFile))
         form.BtnBrowse.PerformClick()

@@ -11,16 +11,20 @@ Public Class OutsideServerTests
         ServeVersion("2.0.0")
         Dim config = Path.Combine(Root, "WelneRex.exe.config")
         File.WriteAllText(config, File.ReadAllText(config).Replace("https://yourhost.com/version.txt", "http://127.0.0.1:8765/version.txt"))
-        File.Delete(Path.Combine(Root, "Updater.log"))
-        Using app = Process.Start(New ProcessStartInfo("mono", "WelneRex.exe") With {.UseShellExecute = False, .WorkingDirectory = Root})
+        ' Started from another folder, as through a shortcut; the updater runs in that folder.
+        Dim elsewhere = Path.Combine(Root, "Election", "elsewhere")
+        Directory.CreateDirectory(elsewhere)
+        Using app = Process.Start(New ProcessStartInfo("mono", Path.Combine(Root, "WelneRex.exe")) With {.UseShellExecute = False, .WorkingDirectory = elsewhere})
             ' The update question is a message box in the other process; Return takes its Yes.
             For i As Integer = 1 To 30
                 If app.WaitForExit(1000) Then Exit For
                 Process.Start("xdotool", "key Return").WaitForExit()
             Next
-            Assert.IsTrue(app.HasExited, "the program ends")
+            Dim ended = app.HasExited
+            If Not ended Then app.Kill()
+            Assert.IsTrue(ended, "the program ends")
         End Using
-        Dim log = Path.Combine(Root, "Updater.log")
+        Dim log = Path.Combine(elsewhere, "Updater.log")
         WaitFor(Function() File.Exists(log) AndAlso File.ReadAllText(log).EndsWith(vbLf), 10)
         StringAssert.StartsWith("Updater ran", File.ReadAllText(log))
     End Sub
@@ -46,7 +50,9 @@ Public Class OutsideServerTests
         LogIn().mnu_Sync.PerformClick()
         Dim sync = Forms.frm_Sync
         sync.btn_Sync.PerformClick()
+        Assert.IsFalse(sync.btn_Sync.Enabled, "off while the mail is sent")
         WaitFor(Function() sync.lbl_LastDate.Text.StartsWith("Last Sync: 2"), 30)
+        Assert.IsTrue(sync.btn_Sync.Enabled)
         Assert.AreEqual("Sync completed successfully! | Data saved successfully.", sync.lbl_Message.Text)
         StringAssert.StartsWith("Status: Success", File.ReadAllText(Path.Combine(Root, "SyncData.txt")))
         WaitFor(Function() ServerOutput.ToString().Contains("error.txt"), 10)

@@ -22,8 +22,11 @@ Public Class StartTests
                                End Sub
         check.Start()
         ServeVersion("1.0.0")
+        ' A first start without LastWork.txt gets the placeholder lines.
+        IO.File.Delete(IO.Path.Combine(Root, "LastWork.txt"))
         MainApp.Main()
         Assert.AreEqual("menus False, login True in main True, open after Exit False", seen)
+        CollectionAssert.AreEqual({"Select", "Select", "Select"}, IO.File.ReadAllLines(IO.Path.Combine(Root, "LastWork.txt")))
     End Sub
 
     <Test>
