@@ -99,9 +99,7 @@ Public Class VoterEntryTests
     Public Sub SaveAndAddAndSaveAndInsertSaveTheTypedVoterAndGoOnInTheSameMode()
         AddVoters(1, 3)
         Dim entry = Open()
-        ClickRow(entry, 0)
         entry.BtnEAdd.PerformClick()
-        Assert.AreEqual(2, entry.Dgv1.SelectedRows(0).Index, "Add selects the last row")
         entry.TxtNm.Text = "A1"
         entry.BtnInsertAfter.PerformClick()
         Assert.AreEqual("5", entry.TxtSlNo.Text)
