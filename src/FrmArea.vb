@@ -126,11 +126,9 @@ Public Class FrmArea
             AddAutoWard(TxtAutoWard.Text, conn)
             Exit Sub
         ElseIf ChkAuto.Visible = False AndAlso ChkOnebyOne.Visible = False AndAlso BtnAdd.Text = "SAVE" Then
-            Dim sqlQuery As String
+            Dim sqlQuery As String = Nothing
             ' Close the connection if open
             If conn.State = ConnectionState.Open Then conn.Close()
-
-            sqlQuery = Nothing
 
             If LblEditAndNew.Text = "New" Then
                 ' A duplicate ward number returns before the Try block, so the Finally block does
@@ -205,7 +203,7 @@ Public Class FrmArea
                 cmd.Parameters.AddWithValue("@comment", TxtLocation.Text)
                 If LblEditAndNew.Text = "Edit" Then cmd.Parameters.AddWithValue("@whereareaid", TxtAreaID.Text)
 
-                Dim b As Integer = cmd.ExecuteNonQuery()
+                cmd.ExecuteNonQuery()
                 If LblEditAndNew.Text = "New" Then
                     MessageBox.Show(Me, TxtAreaNm.Text & " data Create Success", "Success", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 ElseIf LblEditAndNew.Text = "Edit" Then
@@ -221,7 +219,7 @@ Public Class FrmArea
                 ' area list and closes this form either way.
                 FrmVoterEntry.AutoGetData(FrmVoterEntry.CmbAreaName, "Select NAM from area group by NAM", conn)
                 FrmVoterEntry.CmbAreaName.Refresh()
-                FrmVoterEntry.LoadText2()
+                FrmVoterEntry.LoadAreaFields()
                 Close()
             End Try
         End If
@@ -352,7 +350,7 @@ Public Class FrmArea
 
             ' Refresh the combobox and load text
             FrmVoterEntry.CmbAreaName.Refresh()
-            FrmVoterEntry.LoadText2()
+            FrmVoterEntry.LoadAreaFields()
         Catch ex As Exception
             File.AppendAllText(Path.Combine(Application.StartupPath, "error.txt"), ex.Message & Environment.NewLine)
             MsgBox("Error during data refresh: " & ex.Message, MsgBoxStyle.Critical, "Error")
@@ -431,11 +429,11 @@ Public Class FrmArea
     Private Function ward_checking()
         If conn.State = ConnectionState.Open Then conn.Close()
         conn.Open()
-        Dim sno As String = "Select WARDNO from area where WARDNO=?"
-        Dim cmd As New OleDbCommand(sno, conn)
+        Dim sql As String = "Select WARDNO from area where WARDNO=?"
+        Dim cmd As New OleDbCommand(sql, conn)
         cmd.Parameters.AddWithValue("?", TxtWardNo.Text)
-        Dim r As OleDbDataReader = cmd.ExecuteReader
-        If r.Read = True Then
+        Dim reader As OleDbDataReader = cmd.ExecuteReader
+        If reader.Read Then
             TxtWardNo.Text = ""
             TxtWardNo.Select()
             MessageBox.Show(Me, "Ward No " & TxtWardNo.Text & " is Available, Type New", "Ward No Checking", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -449,12 +447,12 @@ Public Class FrmArea
     Private Function editWard_checking()
         If conn.State = ConnectionState.Open Then conn.Close()
         conn.Open()
-        Dim sno As String = "Select WARDNO from area where areaid=?"
-        Dim cmd As New OleDbCommand(sno, conn)
+        Dim sql As String = "Select WARDNO from area where areaid=?"
+        Dim cmd As New OleDbCommand(sql, conn)
         cmd.Parameters.AddWithValue("?", TxtAreaID.Text)
-        Dim r As OleDbDataReader = cmd.ExecuteReader
-        If r.Read = True Then
-            If TxtWardNo.Text <> r.Item("WARDNO").ToString Then
+        Dim reader As OleDbDataReader = cmd.ExecuteReader
+        If reader.Read Then
+            If TxtWardNo.Text <> reader.Item("WARDNO").ToString Then
                 TxtWardNo.Select()
                 Return False
             Else

@@ -70,8 +70,7 @@ Public Class FrmCreateGP
             Dim d = Directory.GetDirectories(sPath)
             combo.Items.Clear()
             For Each s In d
-                Dim ascii As String = Path.GetFileName(s)
-                combo.Items.Add(ascii)
+                combo.Items.Add(Path.GetFileName(s))
             Next
         End If
     End Sub
@@ -166,8 +165,7 @@ Public Class FrmCreateGP
             ' The panchayat goes back to the placeholder, so one from the previous block is not
             ' kept with the new block.
             CmbGP.Text = "Select"
-            Dim DistrictTxt As String = CmbBlock.Text
-            Dim gpPath As String = Path.Combine(currentDirectory, CmbDistrict.Text, DistrictTxt)
+            Dim gpPath As String = Path.Combine(currentDirectory, CmbDistrict.Text, CmbBlock.Text)
 
             CmbGP.DataSource = Nothing 'to empty the CmbGP Data
             CmbGP.Items.Clear() 'to empty the CmbGP list in dropdown menu
@@ -228,12 +226,11 @@ Public Class FrmCreateGP
     End Sub
 
     Private Sub CopyVoterListFile(newPath As String)
-        Dim getPath As String = fileAndExtensionChecking()
+        Dim sourcePath As String = fileAndExtensionChecking()
 
-        If String.IsNullOrEmpty(getPath) Then Exit Sub
+        If String.IsNullOrEmpty(sourcePath) Then Exit Sub
 
         ' The picked file itself is copied, under the name the panchayat database has.
-        Dim sourcePath As String = getPath
         Dim destinationPath As String = Path.Combine(newPath, "voterlist_.accdb")
         My.Computer.FileSystem.CopyFile(sourcePath, destinationPath)
 

@@ -8,7 +8,7 @@ Public Class FrmImport
     Dim dt As New DataTable
     Dim acno As Integer
     Dim partno As Integer
-    Dim Count_TextBox As New ArrayList
+    Dim importSerials As New ArrayList
     Private ReadOnly dt1 As New DataTable
 
     Dim filepath As String = Application.StartupPath & "\LastWork.txt"
@@ -219,7 +219,7 @@ Are you sure remove character automatic", "hi", MessageBoxButtons.YesNo)
         dt1.Dispose()
         dt.Dispose()
         dt1.Clear()
-        Count_TextBox.Clear()
+        importSerials.Clear()
 
         ' Fill appends to existing rows, so dt is emptied first to avoid carrying rows over from
         ' an earlier load.
@@ -275,22 +275,22 @@ Please Change your Side which are correct")
             ' The outer loop runs over the query rows, so dt1 comes out in sl_no_in_part order
             ' whatever order the serials were typed in.
             For Each datarow As DataRow In dt.Rows
-                For Each abc As Integer In Count_TextBox
+                For Each serial As Integer In importSerials
 
 
-                    If datarow.Item(0) = abc Then
+                    If datarow.Item(0) = serial Then
 
-                        Dim link = dt1.Rows.Add()
-                        link.Item(0) = datarow.Item(0)
-                        link.Item(1) = datarow.Item(1)
-                        link.Item(2) = datarow.Item(2)
-                        link.Item(3) = datarow.Item(3)
-                        link.Item(4) = datarow.Item(4)
-                        link.Item(5) = datarow.Item(5)
-                        link.Item(6) = datarow.Item(6)
-                        link.Item(7) = datarow.Item(7)
-                        link.Item(8) = datarow.Item(8)
-                        link.Item(9) = datarow.Item(9)
+                        Dim newRow = dt1.Rows.Add()
+                        newRow.Item(0) = datarow.Item(0)
+                        newRow.Item(1) = datarow.Item(1)
+                        newRow.Item(2) = datarow.Item(2)
+                        newRow.Item(3) = datarow.Item(3)
+                        newRow.Item(4) = datarow.Item(4)
+                        newRow.Item(5) = datarow.Item(5)
+                        newRow.Item(6) = datarow.Item(6)
+                        newRow.Item(7) = datarow.Item(7)
+                        newRow.Item(8) = datarow.Item(8)
+                        newRow.Item(9) = datarow.Item(9)
 
                     End If
 
@@ -312,7 +312,7 @@ Please Change your Side which are correct")
     End Sub
 
     ''' <summary>
-    ''' Builds Count_TextBox from a comma list of serials and "a-b" ranges, leaving out any serial
+    ''' Builds importSerials from a comma list of serials and "a-b" ranges, leaving out any serial
     ''' covered by TxtExcept. Example: "1-5,9" with except "2-3" gives 1,4,5,9. A serial already in
     ''' the list is not added twice. A range whose start is above its end adds nothing.
     ''' </summary>
@@ -374,8 +374,8 @@ Please Change your Side which are correct")
                         Next
 
                         If DupCheck = "NotDup" Then
-                            If Count_TextBox.Contains(s) = False Then
-                                Count_TextBox.Add((s))
+                            If importSerials.Contains(s) = False Then
+                                importSerials.Add(s)
                             End If
 
                             DupCheck = Nothing
@@ -422,8 +422,8 @@ Please Change your Side which are correct")
 
 
                         If DupCheck = "NotDup" Then
-                            If Count_TextBox.Contains(s) = False Then
-                                Count_TextBox.Add((s))
+                            If importSerials.Contains(s) = False Then
+                                importSerials.Add(s)
                             End If
 
                             DupCheck = Nothing
@@ -548,7 +548,7 @@ Please Change your Side which are correct")
             conn.Close()
             MessageBox.Show("Total " & (sl_no - firstSlNo) & " data imported successfully" & If(sl_no - firstSlNo < Dgv1.RowCount, vbCrLf & (Dgv1.RowCount - (sl_no - firstSlNo)) & " failed, see error.txt", ""), "Data Import", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Me.Close()
-            FrmVoterEntry.LoadText2()
+            FrmVoterEntry.LoadAreaFields()
 
             FrmVoterList.Refresh()
 
@@ -572,8 +572,8 @@ Please Change your Side which are correct")
     End Sub
     Private Sub InsertAfter_SlnoChange(areaID As String, insertCount As Integer)
         Dim insert_slno As Integer = Val(TxtImport1stSlNo.Text)
-        ' The result of Sl_No_Change is used as the highest serial to shift.
-        Dim last_slno As Integer = FrmVoterEntry.Sl_No_Change(areaID, conn)
+        ' The voter count is used as the highest serial to shift.
+        Dim last_slno As Integer = FrmVoterEntry.VoterCount(areaID, conn)
 
         If conn.State <> ConnectionState.Open Then conn.Open()
 

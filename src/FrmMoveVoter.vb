@@ -11,19 +11,19 @@ Public Class FrmMoveVoter
     Dim path As String = System.IO.Path.Combine(Application.StartupPath, "Election", line(0), line(1), line(2))
     Dim conn As New OleDbConnection("Provider = Microsoft.ACE.OLEDB.12.0; Data Source =" & path & "\voterlist_.accdb;Persist Security Info=False;")
     ''' <summary>
-    ''' The combos are filled first so that LoadText and LoadText1 can resolve area ids. The grids
-    ''' are then reloaded at row 0.
+    ''' The combos are filled first so that LoadSourceArea and LoadTargetArea can resolve area ids.
+    ''' The grids are then reloaded at row 0.
     ''' </summary>
     Private Sub FrmMoveVoter_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         AutoGetData(CmbAreaName1, "Select NAM from area group by NAM", conn)
         AutoGetData(CmbAreaName2, "Select NAM from area group by NAM", conn)
-        LoadText()
-        LoadText1()
-        FrmVoterList_DgvLoad1(0, Dgv1, LblAreaId1.Text)
-        FrmVoterList_DgvLoad1(0, Dgv2, LblAreaId2.Text)
+        LoadSourceArea()
+        LoadTargetArea()
+        LoadVoterGrid(0, Dgv1, LblAreaId1.Text)
+        LoadVoterGrid(0, Dgv2, LblAreaId2.Text)
     End Sub
-#Region "LoadText/LoadTExt1"
-    Sub LoadText1()
+#Region "LoadSourceArea/LoadTExt1"
+    Sub LoadTargetArea()
         If conn.State = ConnectionState.Open Then
             conn.Close()
         End If
@@ -62,9 +62,9 @@ Public Class FrmMoveVoter
         If (Dgv1.Rows.Count > 0) Then
             CurrentIndex = Dgv1.CurrentRow.Index
         End If
-        FrmVoterList_DgvLoad1(CurrentIndex, Dgv2, LblAreaId2.Text)
+        LoadVoterGrid(CurrentIndex, Dgv2, LblAreaId2.Text)
     End Sub
-    Sub LoadText()
+    Sub LoadSourceArea()
         If conn.State = ConnectionState.Open Then
             conn.Close()
         End If
@@ -102,7 +102,7 @@ Public Class FrmMoveVoter
         If LblAreaId1.Text = "From Area" Then
             LblAreaId1.Text = 0
         End If
-        FrmVoterList_DgvLoad1(CurrentIndex, Dgv1, LblAreaId1.Text)
+        LoadVoterGrid(CurrentIndex, Dgv1, LblAreaId1.Text)
     End Sub
 #End Region
 #Region "AutogetData-ComboBox"
@@ -139,12 +139,12 @@ Public Class FrmMoveVoter
                 conn.Close()
             End If
         Catch ex As Exception
-            MsgBox("Error : " & ex.Message.ToString)
+            MsgBox("Error : " & ex.Message)
         End Try
     End Sub
 #End Region
 #Region "DataGridView load"
-    Private Sub FrmVoterList_DgvLoad1(currentindex As Integer,
+    Private Sub LoadVoterGrid(currentindex As Integer,
                                      dgv As DataGridView,
                                      area As Integer)
         If conn.State = ConnectionState.Open Then
@@ -160,13 +160,13 @@ Public Class FrmMoveVoter
             ' Column order matters. Cell 0 is slno and cell 6 is the status cell that marking
             ' colours, and DatagridColumnSize_Change sizes columns by position. area is an
             ' Integer, so only a number is joined into the text.
-            Dim DgvVoterlistView As String = "Select slno, aclistno, houseno, [nm]  &' '& [surname] & '/' & [rtype] & '-' & [rname] &' '&[rsurname]As Name, sex, age,  statustype from voterlist where areaid=" & area & " order by slno"
-            Dim hcmDgvVoterlistView As New OleDbDataAdapter(DgvVoterlistView, conn)
-            Dim hdtDgvVoterlistView As New DataTable
-            hcmDgvVoterlistView.Fill(hdtDgvVoterlistView)
+            Dim sql As String = "Select slno, aclistno, houseno, [nm]  &' '& [surname] & '/' & [rtype] & '-' & [rname] &' '&[rsurname]As Name, sex, age,  statustype from voterlist where areaid=" & area & " order by slno"
+            Dim adapter As New OleDbDataAdapter(sql, conn)
+            Dim table As New DataTable
+            adapter.Fill(table)
             dgv.AutoGenerateColumns = True
-            dgv.DataSource = hdtDgvVoterlistView
-            dgv.DataMember = hdtDgvVoterlistView.TableName
+            dgv.DataSource = table
+            dgv.DataMember = table.TableName
             DatagridColumnSize_Change(dgv)
 
             ' Row position must follow slno order, because marking and moving work on row index
@@ -209,10 +209,10 @@ Public Class FrmMoveVoter
     End Sub
 #End Region
     Private Sub CmbAreaName1_LostFocus(sender As Object, e As EventArgs) Handles CmbAreaName1.LostFocus
-        LoadText()
+        LoadSourceArea()
     End Sub
     Private Sub CmbAreaName2_LostFocus(sender As Object, e As EventArgs) Handles CmbAreaName2.LostFocus
-        LoadText1()
+        LoadTargetArea()
     End Sub
     Private Sub BtnStartMark_Click(sender As Object, e As EventArgs) Handles BtnStartMark.Click
         Dim rowIndex As Integer = Dgv1.CurrentRow.Index
@@ -238,11 +238,11 @@ Public Class FrmMoveVoter
     End Sub
     Private Sub InsertAfter_SlnoChange()
         If (CmbSelectCategory.Text = "Insert After Selection") Then
-            Dim dt As String
+            Dim sql As String
             ' Dgv2 is not reloaded until after the move, so this still reads the selected row's
             ' serial from before the shift.
             Dim Voter_Slno1 As Integer = Dgv2.Rows(Dgv2.CurrentRow.Index).Cells(0).Value + 1
-            Dim AfterMovetotalVoter As Integer = Gettotaldata()
+            Dim AfterMovetotalVoter As Integer = GetTargetVoterCount()
             Dim movedata1 As Integer = LblTotalMoveData.Text
             If (conn.State = ConnectionState.Open) Then
                 conn.Close()
@@ -255,53 +255,52 @@ Public Class FrmMoveVoter
             ' new number is already free. Example: 10 voters, 3 moving, selection at Sl No 4:
             ' serials 10..5 become 13..8, leaving 5..7 for the moved voters.
             For i As Integer = total To target Step -1
-                dt = " Update voterlist
+                sql = " Update voterlist
                             Set slno=" & j + movedata1 & "
                              where areaid=@areaid and slno=" & j & ""
-                Dim cmd_i As New OleDbCommand(dt, conn)
-                cmd_i.Parameters.AddWithValue("@areaid", LblAreaId2.Text)
-                cmd_i.ExecuteNonQuery()
+                Dim cmd As New OleDbCommand(sql, conn)
+                cmd.Parameters.AddWithValue("@areaid", LblAreaId2.Text)
+                cmd.ExecuteNonQuery()
                 j -= 1
             Next
             conn.Close()
         End If
     End Sub
     ''' <summary>
-    ''' Counts the source area (LblAreaId1). Gettotaldata counts the target area. Both leave the
-    ''' connection open, so every caller closes and reopens it first.
+    ''' Counts the source area (LblAreaId1). GetTargetVoterCount counts the target area. Both leave
+    ''' the connection open, so every caller closes and reopens it first.
     ''' </summary>
-    Public Function Gettotaldata1()
+    Public Function GetSourceVoterCount()
         If (conn.State = ConnectionState.Open) Then
             conn.Close()
         End If
         conn.Open()
         Dim cmd As OleDbCommand
-        Dim Treasury_code As Integer
+        Dim count As Integer
         cmd = New OleDbCommand("Select count(*) from voterlist where areaid=@areaid", conn)
         cmd.Parameters.AddWithValue("@areaid", LblAreaId1.Text)
-        Treasury_code = cmd.ExecuteScalar
-        Return Treasury_code
+        count = cmd.ExecuteScalar
+        Return count
     End Function
-    Public Function Gettotaldata()
+    Public Function GetTargetVoterCount()
         If (conn.State = ConnectionState.Open) Then
             conn.Close()
         End If
         conn.Open()
         Dim cmd As OleDbCommand
-        Dim Treasury_code As Integer
+        Dim count As Integer
         cmd = New OleDbCommand("Select count(*) from voterlist where areaid=@areaid", conn)
         cmd.Parameters.AddWithValue("@areaid", LblAreaId2.Text)
-        Treasury_code = cmd.ExecuteScalar
-        Return Treasury_code
+        count = cmd.ExecuteScalar
+        Return count
     End Function
 
     Private Sub BtnMove_Click(sender As Object, e As EventArgs) Handles BtnMove.Click
-        ' DialogResult.Yes and MsgBoxResult.Yes share the value 6, so this comparison holds.
-        Dim result As MsgBoxResult = MessageBox.Show("Do you want to start Move Voter", "Move Voter", MessageBoxButtons.YesNo, MessageBoxIcon.Information)
-        If result = MsgBoxResult.Yes Then
+        Dim result As DialogResult = MessageBox.Show("Do you want to start Move Voter", "Move Voter", MessageBoxButtons.YesNo, MessageBoxIcon.Information)
+        If result = DialogResult.Yes Then
             Dim Voter_Slno As Integer = 0
             If CmbSelectCategory.Text = "Insert After End" Then
-                Voter_Slno = Gettotaldata() + 1
+                Voter_Slno = GetTargetVoterCount() + 1
             ElseIf CmbSelectCategory.Text = "Insert After Selection" Then
                 InsertAfter_SlnoChange()
                 Dim CurrentIndex As Integer = Dgv2.CurrentRow.Index
@@ -352,23 +351,23 @@ Public Class FrmMoveVoter
                 Next i
                 MessageBox.Show("Move Success", "Moving Voter", MessageBoxButtons.OK, MessageBoxIcon.Information)
             End If
-            ' Must run before LoadText, because it reads the start row's serial and the end row
+            ' Must run before LoadSourceArea, because it reads the start row's serial and the end row
             ' from Dgv1 as it was before the move.
             Delete_Update_SlNo()
             LblTotalMoveData.Text = 0
             BtnEndMark.Enabled = False
             BtnClearSelect.Enabled = False
             BtnMove.Enabled = False
-            LoadText()
-            LoadText1()
+            LoadSourceArea()
+            LoadTargetArea()
         Else
         End If
     End Sub
     Private Function Count_Data()
         Dim Start As Integer = LblStartIndex.Text
-        Dim GetBackColor As Integer = Dgv1.CurrentRow.Index
+        Dim endIndex As Integer = Dgv1.CurrentRow.Index
         Dim Count As Integer = 0
-        For rowIndex As Integer = Start To GetBackColor
+        For rowIndex As Integer = Start To endIndex
             Count += 1
         Next rowIndex
         LblTotalMoveData.Text = Count
@@ -376,12 +375,12 @@ Public Class FrmMoveVoter
     End Function
 
     Private Sub Delete_Update_SlNo()
-        Dim dt As String
+        Dim sql As String
         Dim RemoveData As Integer = LblStartIndex.Text
         Dim Count As Integer = Count_Data()
         Dim Voter_Slno As Integer = Dgv1(0, RemoveData).Value
         ' Counted after the move, so this is the number of voters left in the source area.
-        Dim PreMoveVoter As Integer = Gettotaldata1()
+        Dim PreMoveVoter As Integer = GetSourceVoterCount()
 
         If (conn.State = ConnectionState.Open) Then
             conn.Close()
@@ -392,10 +391,10 @@ Public Class FrmMoveVoter
         ' order so each lower slot is already empty. Example: 20 voters, Sl No 6..8 moved, 17
         ' remain: serials 9..20 become 6..17.
         For i As Integer = Voter_Slno + Count To PreMoveVoter + Count
-            dt = " Update voterlist
+            sql = " Update voterlist
                             Set slno=" & j & "
                              where areaid=@areaid and slno=" & j + Count & ""
-            Dim cmd As New OleDbCommand(dt, conn)
+            Dim cmd As New OleDbCommand(sql, conn)
             cmd.Parameters.AddWithValue("@areaid", LblAreaId1.Text)
             cmd.ExecuteNonQuery()
             j += 1
@@ -420,10 +419,10 @@ Public Class FrmMoveVoter
     ''' loses focus.
     ''' </summary>
     Private Sub CmbAreaName1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CmbAreaName1.SelectedIndexChanged
-        LoadText()
+        LoadSourceArea()
     End Sub
 
     Private Sub CmbAreaName2_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CmbAreaName2.SelectedIndexChanged
-        LoadText1()
+        LoadTargetArea()
     End Sub
 End Class

@@ -539,13 +539,13 @@ Public Class FrmPrint
                 Dim cmd As New OleDbCommand(queryString, conn)
                 cmd.Parameters.AddWithValue("?", Convert.ToString(Dgv1(1, selectedIndex).Value))
 
-                Dim read As OleDbDataReader = cmd.ExecuteReader()
+                Dim reader As OleDbDataReader = cmd.ExecuteReader()
 
-                If read.Read Then
+                If reader.Read Then
 
                     ' LblAreaID holds the AREAID of the row most recently ticked; unticking sets
                     ' it to the literal text "Nothing".
-                    LblAreaID.Text = read(0)
+                    LblAreaID.Text = reader(0)
                 End If
 
                 Dim query As String = "Select statustype from voterlist "
@@ -554,8 +554,8 @@ Public Class FrmPrint
 
                 Dim cmd1 As New OleDbCommand(query, conn)
 
-                Dim read1 As OleDbDataReader = cmd1.ExecuteReader()
-                If Not read1.Read Then
+                Dim statusReader As OleDbDataReader = cmd1.ExecuteReader()
+                If Not statusReader.Read Then
                 End If
 
                 conn.Close()
@@ -628,7 +628,6 @@ Public Class FrmPrint
                         param(4) = New ReportParameter("ParamZillaParisad", reader(4).ToString())      ' ZILLA_PARISAD
                         param(5) = New ReportParameter("ParamGP", reader(5).ToString())                ' NAC
 
-                        '-------------------index--start ---------------
                         For Each row As DataGridViewRow In Dgv1.Rows
                             If Not IsDBNull(row.Cells(0).Value) AndAlso row.Cells(0).Value Then
                                 Dim areaName As String = row.Cells(1).Value.ToString()
@@ -660,7 +659,7 @@ Public Class FrmPrint
                                             row1("Female") = female
                                             row1("Transgender") = transgender
                                             row1("LastSlNo") = GetLastSlNo(area)
-                                            row1("TotalHouseNo") = GetHouseno2(area)
+                                            row1("TotalHouseNo") = GetHouseCount(area)
                                             row1("TotalStrike") = GetStrike(area)
                                             dtindex.Rows.Add(row1)
                                         End If
@@ -684,7 +683,6 @@ Public Class FrmPrint
                             .RefreshReport()
                         End With
                         Report_Collection.ShowDialog()
-                        '---------------- index -End here
                     End If
                 End Using
             End Using
@@ -738,8 +736,8 @@ Public Class FrmPrint
         Return slno
     End Function
 
-    Function CounthouseNOBlank(areaid As Integer)
-        Dim number1 As Integer
+    Function CountHouseNoBlank(areaid As Integer)
+        Dim blankCount As Integer
         Dim qry As String = "Select count(*) from voterlist where areaid=? and houseno='' and not statustype='S'"
 
         Dim cmd As New OleDbCommand(qry, conn)
@@ -749,14 +747,14 @@ Public Class FrmPrint
         Dim rdr As OleDbDataReader = cmd.ExecuteReader()
 
         While rdr.Read
-            number1 = rdr.GetValue(0).ToString
+            blankCount = rdr.GetValue(0)
         End While
         conn.Close()
-        Return number1
+        Return blankCount
     End Function
 
-    Function CounteHouseno0(areaid As Integer)
-        Dim number2 As Integer
+    Function CountHouseNoZero(areaid As Integer)
+        Dim zeroCount As Integer
         Dim qry As String = "Select count(*) from voterlist where areaid=? and houseno='0' and not statustype='S'"
 
         Dim cmd As New OleDbCommand(qry, conn)
@@ -766,10 +764,10 @@ Public Class FrmPrint
         Dim rdr As OleDbDataReader = cmd.ExecuteReader()
 
         While rdr.Read
-            number2 = rdr.GetValue(0).ToString
+            zeroCount = rdr.GetValue(0)
         End While
         conn.Close()
-        Return number2
+        Return zeroCount
     End Function
 
     ''' <summary>
@@ -778,7 +776,7 @@ Public Class FrmPrint
     ''' an Integer rounds half to even. Example: groups "1", "2", "0" and "" give 4, ten '0' rows
     ''' add 10/4 = 2.5 → 2, six blank rows add 6/4 = 1.5 → 2, total 8.
     ''' </summary>
-    Function GetHouseno2(areaid As Integer)
+    Function GetHouseCount(areaid As Integer)
         Dim qry As String = "Select houseno from voterlist where areaid=? and not statustype='S' group by houseno"
         Dim houseList As New List(Of String)
         Dim cmd As New OleDbCommand(qry, conn)
@@ -795,15 +793,13 @@ Public Class FrmPrint
 
         ' The '0' and '' groups are already counted once in houseList, and these quarter counts
         ' are added on top of that.
-        Dim number2 As Integer = CounteHouseno0(areaid)
-        number2 = number2 / 4
+        Dim zeroHouses As Integer = CountHouseNoZero(areaid)
+        zeroHouses = zeroHouses / 4
 
-        Dim number3 As Integer = CounthouseNOBlank(areaid)
-        number3 = number3 / 4
-        Dim number1 As Integer = houseList.Count
+        Dim blankHouses As Integer = CountHouseNoBlank(areaid)
+        blankHouses = blankHouses / 4
         ' Example: 4 groups + 2 + 2 = 8.
-        Dim tottalHouse As Integer = number1 + number2 + number3
-        Return tottalHouse
+        Return houseList.Count + zeroHouses + blankHouses
 
     End Function
 
@@ -831,7 +827,6 @@ Public Class FrmPrint
             End If
             reader.Close()
 
-            '-------------------index--start ---------------
             dtindex.Clear() ' Reset table
 
             ' dtindex is shared with Total_Index and keeps its columns between runs; Clear removes
@@ -900,7 +895,6 @@ Public Class FrmPrint
                 .RefreshReport()
             End With
             Report_Collection.ShowDialog()
-            '---------------- index -End here
         Catch ex As Exception
             File.AppendAllText(Path.Combine(Application.StartupPath, "error.txt"), ex.Message & Environment.NewLine)
             MessageBox.Show("Error: " & ex.Message, "Print Index", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -1337,12 +1331,12 @@ Public Class FrmPrint
             If conn.State = ConnectionState.Open Then conn.Close()
             conn.Open()
 
-            ' 1. Get all unique AreaIDs from voterlist
+            ' Get all unique AreaIDs from voterlist
             Dim areaTable As New DataTable()
             Dim areaAdapter As New OleDbDataAdapter("SELECT DISTINCT areaid FROM voterlist", conn)
             areaAdapter.Fill(areaTable)
 
-            ' 2. For each areaID, get all id values ordered by slno
+            ' For each areaID, get all id values ordered by slno
             For Each areaRow As DataRow In areaTable.Rows
                 Dim areaId As String = areaRow("areaid").ToString()
 
@@ -1359,7 +1353,7 @@ Public Class FrmPrint
                 For Each idRow As DataRow In idTable.Rows
                     Dim id As Integer = Convert.ToInt32(idRow("id"))
 
-                    ' 3. Update each row with new slno for this ID
+                    ' Update each row with new slno for this ID
                     Dim updateCmd As New OleDbCommand("UPDATE voterlist SET slno = @SlNo WHERE id = @ID", conn)
                     ' OLE DB ignores parameter names and binds by position, so @SlNo must be added
                     ' before @ID to match their order in the UPDATE text.

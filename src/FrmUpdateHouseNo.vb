@@ -13,9 +13,9 @@ Public Class FrmUpdateHouseNo
     ''' become folder names under Election.
     ''' </summary>
     Dim line() As String = File.ReadAllLines(filepath)
-    Dim path1 As String = Path.Combine(Application.StartupPath, "Election", line(0), line(1), line(2))
+    Dim dataPath As String = Path.Combine(Application.StartupPath, "Election", line(0), line(1), line(2))
 
-    Dim conn As New OleDbConnection("Provider = Microsoft.ACE.OLEDB.12.0; Data Source =" + path1 + "\voterlist_.accdb;Persist Security Info=False;")
+    Dim conn As New OleDbConnection("Provider = Microsoft.ACE.OLEDB.12.0; Data Source =" + dataPath + "\voterlist_.accdb;Persist Security Info=False;")
     Private Sub BtnBrowse_Click(sender As Object, e As EventArgs) Handles BtnBrowse.Click
         If RdoBlock.Checked = True Then
             RdoGp.Checked = False
@@ -100,7 +100,7 @@ Public Class FrmUpdateHouseNo
             UpdateLabel(currentFile)
             System.Threading.Thread.Sleep(1000)
             UpdateLabel("Updating HouseNo.....")
-            Dim con1 As New OleDbConnection("Provider = Microsoft.ACE.OLEDB.12.0; Data Source =" + currentFile + ";Persist Security Info=False;")
+            Dim fileConn As New OleDbConnection("Provider = Microsoft.ACE.OLEDB.12.0; Data Source =" + currentFile + ";Persist Security Info=False;")
             If conn.State = ConnectionState.Open Then
                 conn.Close()
             End If
@@ -108,23 +108,23 @@ Public Class FrmUpdateHouseNo
 
             Dim query As String = "Select acpartno from voterlist group by acpartno"
 
-            If con1.State = ConnectionState.Open Then
-                con1.Close()
+            If fileConn.State = ConnectionState.Open Then
+                fileConn.Close()
             End If
-            con1.Open()
-            Dim cmd As New OleDbCommand(query, con1)
+            fileConn.Open()
+            Dim cmd As New OleDbCommand(query, fileConn)
             Dim dr As OleDbDataReader
             dr = cmd.ExecuteReader
 
-            Dim al As New ArrayList()
+            Dim partNos As New ArrayList()
             While dr.Read()
                 For k = 0 To dr.FieldCount - 1
-                    al.Add(dr(k))
+                    partNos.Add(dr(k))
                 Next
             End While
             Dim comstr As String = String.Empty
             ' Each part value is converted to Integer here, so a null acpartno throws.
-            For Each partNo As Integer In al
+            For Each partNo As Integer In partNos
                 ' The fields r(0) to r(7) are read by their place in this column list, so
                 ' reordering it changes what gets written where.
                 comstr = "Select AC_no, Part_No, sl_no_in_part,house_No,voternm,voter_surnm,rname,rsurname  from Main Where AC_no=122 and Part_No=" & partNo & " order by Part_No, sl_no_in_part"
@@ -139,11 +139,11 @@ Public Class FrmUpdateHouseNo
                     Dim sqlhouseupdate As String = " Update voterlist
                             Set houseno=?, nm=?, surname=?,rname=?,rsurname=? 
                              where acno=" & r(0) & " and acpartno=" & r(1) & " and aclistno=" & r(2) & ""
-                    If con1.State = ConnectionState.Open Then
-                        con1.Close()
+                    If fileConn.State = ConnectionState.Open Then
+                        fileConn.Close()
                     End If
-                    con1.Open()
-                    Dim updatecommand As New OleDbCommand(sqlhouseupdate, con1)
+                    fileConn.Open()
+                    Dim updatecommand As New OleDbCommand(sqlhouseupdate, fileConn)
                     ' ToString turns a DBNull from Main into an empty string.
                     updatecommand.Parameters.AddWithValue("@houseno", r(3).ToString())
                     updatecommand.Parameters.AddWithValue("@nm", r(4).ToString())
@@ -153,14 +153,14 @@ Public Class FrmUpdateHouseNo
                     updatecommand.ExecuteNonQuery()
                     ' The percentage counts rows within the current part only. For example, row 37
                     ' of 150 gives 24.67, which rounds to 25.
-                    Dim persentage As Double = Math.Round((j / dt.Rows.Count) * 100)
-                    UpdateLabel(r(0) & "-" & r(1) & "-" & r(2) & " - " & persentage & " % data is updated House No")
+                    Dim percentage As Double = Math.Round((j / dt.Rows.Count) * 100)
+                    UpdateLabel(r(0) & "-" & r(1) & "-" & r(2) & " - " & percentage & " % data is updated House No")
                     j += 1
                 Next
             Next
             ' The file is done, so its reader and both connections are let go.
             dr.Close()
-            con1.Close()
+            fileConn.Close()
             conn.Close()
             i += 1
         Next

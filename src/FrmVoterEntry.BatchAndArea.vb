@@ -1,7 +1,6 @@
 Imports System.IO
 Imports ClosedXML.Excel
 Imports System.Data.OleDb
-Imports WelneRex.GlobalModule
 Imports WelneRex.frmimport
 Imports Microsoft.Reporting.WinForms
 Imports System.Text
@@ -286,9 +285,9 @@ Partial Public Class FrmVoterEntry
     End Sub
     Private Sub BtnNew_Click(sender As Object, e As EventArgs) Handles BtnNew.Click
         Try
-            ' This holds the highest AREAID, not a row count. It is 0 for an empty table or after
-            ' an error, and the call leaves the connection closed, so it is reopened below.
-            Dim MaxRow As Integer = Total_RowCount(conn)
+            ' It is 0 for an empty table or after an error, and the call leaves the connection
+            ' closed, so it is reopened below.
+            Dim maxAreaIdValue As Integer = MaxAreaId(conn)
 
             FrmArea.LblEditAndNew.Text = "New"
 
@@ -299,7 +298,7 @@ Partial Public Class FrmVoterEntry
             conn.Open()
 
             Using cmd As New OleDbCommand(sqlCmd, conn)
-                cmd.Parameters.AddWithValue("@areaid", MaxRow)
+                cmd.Parameters.AddWithValue("@areaid", maxAreaIdValue)
                 Using dr As OleDbDataReader = cmd.ExecuteReader
                     ' When no area has the highest id, as with an empty table, nothing is
                     ' prefilled, but the dialog still opens.
@@ -325,7 +324,7 @@ Partial Public Class FrmVoterEntry
                         ' D2 pads to at least two digits, so 8 shows as 08 and 100 stays 100.
                         FrmArea.TxtAreaNm.Text = String.Format("{0} - {1:D2}", baseNam, wardNo)
                         ' The new area takes the next id after the current highest.
-                        FrmArea.TxtAreaID.Text = (MaxRow + 1).ToString
+                        FrmArea.TxtAreaID.Text = (maxAreaIdValue + 1).ToString
 
                         MapFormFields(dr)
                     End If
@@ -367,8 +366,8 @@ Partial Public Class FrmVoterEntry
     ''' <summary>
     ''' The result is declared without a type and is returned as an Integer.
     ''' </summary>
-    Public Function Total_RowCount(ByVal Conn As OleDb.OleDbConnection)
-        Dim rowCount As Integer = 0
+    Public Function MaxAreaId(ByVal Conn As OleDb.OleDbConnection)
+        Dim maxId As Integer = 0
         Try
 
             If Conn.State = ConnectionState.Closed Then Conn.Open()
@@ -376,7 +375,7 @@ Partial Public Class FrmVoterEntry
             Dim query As String = "SELECT MAX(AREAID) FROM Area"
             Using cmd As New OleDbCommand(query, Conn)
                 Dim result = cmd.ExecuteScalar()
-                rowCount = If(IsDBNull(result), 0, Convert.ToInt32(result))
+                maxId = If(IsDBNull(result), 0, Convert.ToInt32(result))
             End Using
         Catch ex As Exception
             ' Log and notify error
@@ -386,10 +385,10 @@ Partial Public Class FrmVoterEntry
             ' Ensure the connection is closed
             Conn.Close()
         End Try
-        Return rowCount
+        Return maxId
     End Function
 
-    Public Function row_Validate(ByVal Conn As OleDb.OleDbConnection)
+    Public Function IsAreaTableEmpty(ByVal Conn As OleDb.OleDbConnection)
         Try
             If Conn.State = ConnectionState.Closed Then Conn.Open()
 
@@ -432,7 +431,7 @@ Partial Public Class FrmVoterEntry
                     MessageBox.Show(CmbAreaName.Text & " Delete Success", "Area Delete", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     ' The area list is reloaded so the deleted name no longer appears.
                     AutoGetData(CmbAreaName, "SELECT NAM FROM area GROUP BY NAM", conn)
-                    LoadText2()
+                    LoadAreaFields()
                 Catch ex As Exception
                     File.AppendAllText(Path.Combine(Application.StartupPath, "error.txt"), ex.Message & Environment.NewLine)
                     MsgBox("Error deleting area: " & ex.Message)
@@ -454,8 +453,8 @@ Partial Public Class FrmVoterEntry
                 MsgBox("Please select a valid voter to delete.")
                 Exit Sub
             End If
-            Dim result As MsgBoxResult = MessageBox.Show("Do you want to Delete Data?", "Delete", MessageBoxButtons.YesNo, MessageBoxIcon.Information)
-            If result = MsgBoxResult.Yes Then
+            Dim result As DialogResult = MessageBox.Show("Do you want to Delete Data?", "Delete", MessageBoxButtons.YesNo, MessageBoxIcon.Information)
+            If result = DialogResult.Yes Then
                 LblMode.Text = "Delete"
                 Dim sqlCmd As String = "DELETE FROM voterlist WHERE areaid=@AreaID AND slno=@SlNo"
                 Using cmd As New OleDbCommand(sqlCmd, conn)

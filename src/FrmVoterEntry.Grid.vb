@@ -229,12 +229,12 @@ Partial Public Class FrmVoterEntry
     End Sub
 #End Region
 
-#Region "LoadText2()"
+#Region "LoadAreaFields()"
     ''' <summary>
     ''' Looks up the area by name and fills the area fields from the first match only. With no
     ''' match, the fields and LblAreaID keep their previous values.
     ''' </summary>
-    Public Sub LoadText2()
+    Public Sub LoadAreaFields()
         Try
             ' Ensure the connection is open
             If conn.State = ConnectionState.Open Then
@@ -299,7 +299,7 @@ Partial Public Class FrmVoterEntry
                 previousAreaName = currentAreaName
 
                 ' Load text boxes based on the selected item
-                LoadText2()
+                LoadAreaFields()
             End If
         End If
     End Sub
@@ -479,21 +479,20 @@ Partial Public Class FrmVoterEntry
 
             ' Retrieve data based on the combined area identifier
             Dim sqlQuery As String = "SELECT AREAID, NAM, SUBDIVISIO, AC_NO, AC_NAME, DISTRICT, BLOCK, ZILLA_PARISAD, NAC, WARDNO, WARDNAME, PS, BOOTHNO, BOOTHNAME, COMMENT, PSPREFIX, BLOCKPREFI FROM area WHERE NAM=?"
-            Dim sql As OleDbCommand = New OleDbCommand(sqlQuery, conn)
-            sql.Parameters.AddWithValue("?", CmbAreaName.Text)
-            Dim readers As OleDbDataReader = sql.ExecuteReader()
-            If readers.Read() Then
+            Dim cmd As New OleDbCommand(sqlQuery, conn)
+            cmd.Parameters.AddWithValue("?", CmbAreaName.Text)
+            Dim reader As OleDbDataReader = cmd.ExecuteReader()
+            If reader.Read() Then
                 ' Load the area details into the text boxes
                 Dim areaControls = {FrmArea.TxtAreaID, FrmArea.TxtAreaNm, FrmArea.TxtSubdiv, FrmArea.TxtAcNo, FrmArea.TxtAcName, FrmArea.TxtDistrict, FrmArea.TxtBlock, FrmArea.TxtZillaParsad, FrmArea.TxtGp, FrmArea.TxtWardNo, FrmArea.TxtWardNm, FrmArea.TxtPs, FrmArea.TxtBoothNo, FrmArea.TxtBoothNm, FrmArea.TxtLocation, FrmArea.TxtGpEng, FrmArea.TxtBlockEng}
                 For i As Integer = 0 To areaControls.Length - 1
-                    areaControls(i).Text = If(IsDBNull(readers(i)), "", readers(i).ToString())
+                    areaControls(i).Text = If(IsDBNull(reader(i)), "", reader(i).ToString())
                 Next
 
                 ' Area Name
-                Dim areaName = readers("NAM").ToString()
-                FrmArea.TxtAreaNm.Text = areaName
+                FrmArea.TxtAreaNm.Text = reader("NAM").ToString()
             End If
-            readers.Close()
+            reader.Close()
             ' Runs even when no area row matched, leaving the fields empty but enabled.
             FrmArea_TextEnable()
             With FrmArea
@@ -600,7 +599,7 @@ Partial Public Class FrmVoterEntry
         End If
 
         ' Adjust Print button based on mode
-        BtnPrint.Enabled = If(FrmVoterList.LblMode.Text = "Admin Mode", True, False)
+        BtnPrint.Enabled = FrmVoterList.LblMode.Text = "Admin Mode"
 
     End Sub
 #End Region
@@ -623,8 +622,7 @@ Partial Public Class FrmVoterEntry
             Dim result As Object = query.ExecuteScalar()
 
             ' Directly set the TextBox to the calculated serial number without checking it
-            Dim Try_Sno As Integer = If(IsDBNull(result), 1, Convert.ToInt32(result) + 1)
-            TxtSlNo.Text = Try_Sno.ToString()
+            TxtSlNo.Text = If(IsDBNull(result), 1, Convert.ToInt32(result) + 1).ToString()
 
         Catch ex As Exception
             IO.File.AppendAllText(IO.Path.Combine(Application.StartupPath, "error.txt"), ex.Message & Environment.NewLine)

@@ -7,14 +7,14 @@ Partial Public Class FrmVoterEntry
     Private Sub FrmVoterEntry_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             ' The print button depends on the exact mode text shown on FrmVoterList.
-            BtnPrint.Enabled = If(FrmVoterList.LblMode.Text = "Admin Mode" OrElse FrmVoterList.LblMode.Text = "Demo Operator", True, False)
+            BtnPrint.Enabled = FrmVoterList.LblMode.Text = "Admin Mode" OrElse FrmVoterList.LblMode.Text = "Demo Operator"
             CmbCategory.Text = "Select"
             ' Find and Replace works on the area open here; closing this form disables it.
             FrmVoterList.MnuFindnReplace.Enabled = True
 
             ' GROUP BY lists each area name once.
             AutoGetData(CmbAreaName, "SELECT NAM FROM area GROUP BY NAM", conn)
-            LoadText2()
+            LoadAreaFields()
             DatagridColumnSize_Change()
             ApplyConditionalRowFormatting()
 

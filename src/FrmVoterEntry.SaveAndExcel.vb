@@ -214,9 +214,9 @@ Partial Public Class FrmVoterEntry
         End Using
     End Sub
 
-    Private Sub ExportToExcelUsingEPPlus()
+    Private Sub ExportToExcelUsingClosedXML()
         Try
-            ' --- Step 1: Get save file path ---
+            ' Get save file path
             Dim filePath As String = ""
             Using sfd As New SaveFileDialog()
                 sfd.Filter = "Excel Files (*.xlsx)|*.xlsx"
@@ -230,11 +230,11 @@ Partial Public Class FrmVoterEntry
                 End If
             End Using
 
-            ' --- Step 2: Create workbook ---
+            ' Create workbook
             Using workbook As New XLWorkbook()
                 Dim worksheet = workbook.Worksheets.Add("Voter List")
 
-                ' --- Step 3: Write headers ---
+                ' Write headers
                 worksheet.Cell(1, 1).Value = "ID"
                 worksheet.Cell(1, 2).Value = "AreaID"
                 worksheet.Cell(1, 3).Value = "SlNo"
@@ -245,7 +245,7 @@ Partial Public Class FrmVoterEntry
                 worksheet.Cell(1, 8).Value = "PartNo"
                 worksheet.Cell(1, 9).Value = "NewPartNo"
 
-                ' --- Step 4: Fetch and write data ---
+                ' Fetch and write data
                 If conn.State = ConnectionState.Open Then conn.Close()
                 conn.Open()
 

@@ -43,8 +43,8 @@ Partial Public Class FrmVoterEntry
         Try
             Dim row As Integer = Dgv1.CurrentRow.Index
             Dim newSlno As Integer = Convert.ToInt32(Dgv1(0, row).Value) ' slno after insertion is the starting
-            ' Sl_No_Change is called before opening because it closes the connection itself.
-            Dim oldSlno As Integer = Sl_No_Change(LblAreaID.Text, conn) + 1
+            ' VoterCount is called before opening because it closes the connection itself.
+            Dim oldSlno As Integer = VoterCount(LblAreaID.Text, conn) + 1
 
             If conn.State = ConnectionState.Closed Then
                 conn.Open()
@@ -149,7 +149,7 @@ Partial Public Class FrmVoterEntry
     ''' Returns 0 when the query fails, after logging and showing the error. Always closes the
     ''' connection passed in, even if the caller had it open.
     ''' </summary>
-    Public Function Sl_No_Change(areaid As String, conn As OleDbConnection)
+    Public Function VoterCount(areaid As String, conn As OleDbConnection)
         Dim count As Integer = 0
 
         Try
@@ -301,10 +301,9 @@ Partial Public Class FrmVoterEntry
         ApplyConditionalRowFormatting()
     End Sub
     Private Sub MoveRowBySwappingSlno(up As Boolean)
-        Dim dgv As DataGridView = Dgv1
 
-        If dgv.CurrentRow Is Nothing Then Return
-        Dim currentIndex As Integer = dgv.CurrentRow.Index
+        If Dgv1.CurrentRow Is Nothing Then Return
+        Dim currentIndex As Integer = Dgv1.CurrentRow.Index
         Dim areaid As String = LblAreaID.Text
 
         ' Get current and target slno values
@@ -314,14 +313,14 @@ Partial Public Class FrmVoterEntry
             For i As Integer = currentIndex - 1 To 0 Step -1
                 ' Rows without a serial, such as the grid's new-row line, are skipped when looking
                 ' for the neighbour.
-                If dgv.Rows(i).Cells("slno").Value IsNot Nothing Then
+                If Dgv1.Rows(i).Cells("slno").Value IsNot Nothing Then
                     targetIndex = i
                     Exit For
                 End If
             Next
         Else
-            For i As Integer = currentIndex + 1 To dgv.Rows.Count - 1
-                If dgv.Rows(i).Cells("slno").Value IsNot Nothing Then
+            For i As Integer = currentIndex + 1 To Dgv1.Rows.Count - 1
+                If Dgv1.Rows(i).Cells("slno").Value IsNot Nothing Then
                     targetIndex = i
                     Exit For
                 End If
@@ -331,8 +330,8 @@ Partial Public Class FrmVoterEntry
         If targetIndex = -1 Then Return
 
         ' Get slno values
-        Dim currentSlno As Integer = CInt(dgv.Rows(currentIndex).Cells("slno").Value)
-        Dim targetSlno As Integer = CInt(dgv.Rows(targetIndex).Cells("slno").Value)
+        Dim currentSlno As Integer = CInt(Dgv1.Rows(currentIndex).Cells("slno").Value)
+        Dim targetSlno As Integer = CInt(Dgv1.Rows(targetIndex).Cells("slno").Value)
 
         ' Get the id values from database
         Dim currentId As Integer = GetIdFromAreaidAndSlno(areaid, currentSlno)
@@ -346,11 +345,11 @@ Partial Public Class FrmVoterEntry
         ' Swap all cell values EXCEPT slno in DataGridView; for the display only, so the swapped
         ' AcList and Part No are not written to the voter still at each serial.
         RemoveHandler Dgv1.CellValueChanged, AddressOf Dgv1_CellValueChanged
-        For i = 0 To dgv.ColumnCount - 1
-            If dgv.Columns(i).Name.ToLower = "slno" Then Continue For
-            Dim temp = dgv.Rows(currentIndex).Cells(i).Value
-            dgv.Rows(currentIndex).Cells(i).Value = dgv.Rows(targetIndex).Cells(i).Value
-            dgv.Rows(targetIndex).Cells(i).Value = temp
+        For i = 0 To Dgv1.ColumnCount - 1
+            If Dgv1.Columns(i).Name.ToLower = "slno" Then Continue For
+            Dim temp = Dgv1.Rows(currentIndex).Cells(i).Value
+            Dgv1.Rows(currentIndex).Cells(i).Value = Dgv1.Rows(targetIndex).Cells(i).Value
+            Dgv1.Rows(targetIndex).Cells(i).Value = temp
         Next
         AddHandler Dgv1.CellValueChanged, AddressOf Dgv1_CellValueChanged
 
@@ -376,10 +375,10 @@ Partial Public Class FrmVoterEntry
             conn.Close()
 
             ' Move selection to the updated row (highlight row at targetIndex)
-            dgv.ClearSelection()
+            Dgv1.ClearSelection()
             ' Selection follows the moved voter to its new position.
-            dgv.Rows(targetIndex).Selected = True
-            dgv.CurrentCell = dgv.Rows(targetIndex).Cells(1)  ' Optional: Focus name cell or any valid cell
+            Dgv1.Rows(targetIndex).Selected = True
+            Dgv1.CurrentCell = Dgv1.Rows(targetIndex).Cells(1)  ' Optional: Focus name cell or any valid cell
         Catch ex As Exception
             File.AppendAllText(Path.Combine(Application.StartupPath, "error.txt"), ex.Message & Environment.NewLine)
             MessageBox.Show("Error: " & ex.Message)
@@ -393,7 +392,7 @@ Partial Public Class FrmVoterEntry
     ''' </summary>
     Private Function GetIdFromAreaidAndSlno(areaid As String, slno As Integer) As Integer
 
-        'Fuction to get database ID's upon giving Areaid and SL No
+        'Function to get database ID's upon giving Areaid and SL No
         Dim idValue As Integer = -1
         Try
             If conn.State = ConnectionState.Closed Then conn.Open()

@@ -19,7 +19,7 @@ Public Class FrmVoterList
     ''' The mapping database sits beside the executable. Its Main table gives the find text in
     ''' column 1 and the replacement in column 2, read by position, not by name.
     ''' </summary>
-    Dim con1 As New System.Data.OleDb.OleDbConnection("Provider = Microsoft.ACE.OLEDB.12.0; Data Source =" & System.Windows.Forms.Application.StartupPath & "\" & "Unicode_To_Akruti.accdb;Persist Security Info=False;")
+    Dim fontMapConn As New System.Data.OleDb.OleDbConnection("Provider = Microsoft.ACE.OLEDB.12.0; Data Source =" & System.Windows.Forms.Application.StartupPath & "\" & "Unicode_To_Akruti.accdb;Persist Security Info=False;")
 
     Private Sub FrmVoterList_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' The menu strip and date stay hidden until login; logout hides them again.
@@ -34,7 +34,6 @@ Public Class FrmVoterList
 
         FrmLogin.MdiParent = Me
         FrmLogin.Show()
-        Dim today As Date = Date.Today
         LblTime.Text = "Date : " & Format(Now, "dddd") & ", " & Date.Today.ToString("D")
     End Sub
 
@@ -49,11 +48,9 @@ Public Class FrmVoterList
     End Sub
 
     Private Sub MnuWardList_Click(sender As Object, e As EventArgs) Handles MnuWardList.Click
-        Dim line As String() = Nothing
-        Dim lastWorkFile As String = Application.StartupPath & "\" & "LastWork.txt"
         ' The file is read again on each click, so a source chosen since startup is used rather
         ' than the one in the path field.
-        line = System.IO.File.ReadAllLines(filepath)
+        Dim line As String() = System.IO.File.ReadAllLines(filepath)
         ' voterlist_.accdb must exist in this folder; otherwise the user is sent to FrmCreateGP
         ' instead of voter entry.
         Dim path As String = System.IO.Path.Combine(Application.StartupPath, "Election", line(0), line(1), line(2))
@@ -74,8 +71,6 @@ Public Class FrmVoterList
                 ChildForm.Close()
             Next
             FrmVoterEntry.MdiParent = Me
-            Dim ward As Integer
-            ward = 0
             FrmVoterEntry.Show()
         End If
     End Sub
@@ -121,18 +116,15 @@ Public Class FrmVoterList
 
     Public Sub Replace_file()
         Try
-
-            Dim textfile As String = Application.StartupPath & "\" & "VoterList.txt"
-
             ' Opening an OleDbConnection that is already open throws, so a leftover open
             ' connection is closed first.
-            If con1.State = ConnectionState.Open Then
-                con1.Close()
+            If fontMapConn.State = ConnectionState.Open Then
+                fontMapConn.Close()
             End If
             Dim sql As String = "Select * from Main"
-            con1.Open()
-            Dim com As New OleDb.OleDbCommand(sql, con1)
-            Dim con As OleDb.OleDbDataReader = com.ExecuteReader
+            fontMapConn.Open()
+            Dim com As New OleDb.OleDbCommand(sql, fontMapConn)
+            Dim reader As OleDb.OleDbDataReader = com.ExecuteReader
             If My_Connection.con.State = ConnectionState.Open Then
                 My_Connection.con.Close()
             End If
@@ -143,7 +135,7 @@ Public Class FrmVoterList
             ' database.
             Dim da As New OleDb.OleDbDataAdapter(sql, My_Connection.con)
             da.Fill(dt)
-            Do While con.Read
+            Do While reader.Read
                 NotifyIcon1.Visible = True
                 NotifyIcon1.Icon = SystemIcons.Information
                 NotifyIcon1.Text = "Belvalix"
@@ -154,8 +146,8 @@ Public Class FrmVoterList
                 NotifyIcon1.ShowBalloonTip(3000)
                 NotifyIcon1.Visible = False
 
-                Dim pattern As String = con.GetValue(1).ToString
-                Dim replacement As String = con.GetValue(2).ToString
+                Dim pattern As String = reader.GetValue(1).ToString
+                Dim replacement As String = reader.GetValue(2).ToString
                 Dim totalrows, count As Integer
                 totalrows = dt.Rows.Count - 1
                 count = 0
@@ -177,8 +169,8 @@ Public Class FrmVoterList
                 Next
 
             Loop
-            con.Close()
-            con1.Close()
+            reader.Close()
+            fontMapConn.Close()
 
             NotifyIcon1.Visible = True
             NotifyIcon1.Icon = SystemIcons.Information
@@ -202,7 +194,7 @@ Public Class FrmVoterList
             NotifyIcon1.Visible = True
             NotifyIcon1.ShowBalloonTip(3000)
             NotifyIcon1.Visible = False
-            con1.Close()
+            fontMapConn.Close()
         End Try
     End Sub
 
@@ -211,13 +203,13 @@ Public Class FrmVoterList
         Try
             Dim textfile As String = Application.StartupPath & "\" & "VoterList.txt"
 
-            If con1.State = ConnectionState.Open Then
-                con1.Close()
+            If fontMapConn.State = ConnectionState.Open Then
+                fontMapConn.Close()
             End If
             Dim sql As String = "Select * from Main"
-            con1.Open()
-            Dim com As New OleDb.OleDbCommand(sql, con1)
-            Dim con As OleDb.OleDbDataReader = com.ExecuteReader
+            fontMapConn.Open()
+            Dim com As New OleDb.OleDbCommand(sql, fontMapConn)
+            Dim reader As OleDb.OleDbDataReader = com.ExecuteReader
             NotifyIcon1.Visible = True
             NotifyIcon1.Icon = SystemIcons.Information
             NotifyIcon1.Text = "Belvalix"
@@ -228,29 +220,28 @@ Public Class FrmVoterList
             NotifyIcon1.ShowBalloonTip(3000)
             NotifyIcon1.Visible = False
             Dim count As Integer = 0
-            Dim count2 As Integer = 0
-            Dim str As String
-            Dim str2 As String
-            Do While con.Read
+            Dim pattern As String
+            Dim replacement As String
+            Do While reader.Read
 
-                str = con.GetValue(1).ToString
-                str2 = con.GetValue(2).ToString
+                pattern = reader.GetValue(1).ToString
+                replacement = reader.GetValue(2).ToString
 
                 ' Each mapping row rewrites the whole of VoterList.txt. Mappings run in reader
                 ' order, each on the output of the ones before, so "a" to "b" followed by "b" to
                 ' "c" turns an original "a" into "c". An empty pattern makes String.Replace throw,
                 ' which lands in the Catch below.
-                My.Computer.FileSystem.WriteAllText(textfile, My.Computer.FileSystem.ReadAllText(textfile).Replace(str, str2), False)
-                count2 = count2 + 1
+                My.Computer.FileSystem.WriteAllText(textfile, My.Computer.FileSystem.ReadAllText(textfile).Replace(pattern, replacement), False)
+                count = count + 1
                 ' Shows mappings applied minus one, not a percentage: after 5 mappings it reads
                 ' "4%".
-                UpdateLabel(count2 - 1 & "%")
+                UpdateLabel(count - 1 & "%")
             Loop
-            con.Close()
+            reader.Close()
             My_Connection.con.Close()
             MsgBox("Convertion Sucess")
-            con.Close()
-            con1.Close()
+            reader.Close()
+            fontMapConn.Close()
 
             NotifyIcon1.Visible = True
             NotifyIcon1.Icon = SystemIcons.Information
@@ -274,7 +265,7 @@ Public Class FrmVoterList
             NotifyIcon1.ShowBalloonTip(3000)
             NotifyIcon1.Visible = False
             My_Connection.con.Close()
-            con1.Close()
+            fontMapConn.Close()
 
 
         End Try
@@ -309,17 +300,15 @@ Public Class FrmVoterList
     End Sub
 
     Private Sub MnuUpdateHouseNo_Click(sender As Object, e As EventArgs) Handles MnuUpdateHouseNo.Click
-        ' The DialogResult is held as MsgBoxResult; Yes and No have the same values in both enums,
-        ' so the comparisons hold.
-        Dim dresult As MsgBoxResult = MessageBox.Show("Do you want to Update House No", "House No Update", MessageBoxButtons.YesNo, MessageBoxIcon.Information)
-        If dresult = MsgBoxResult.Yes Then
+        Dim dresult As DialogResult = MessageBox.Show("Do you want to Update House No", "House No Update", MessageBoxButtons.YesNo, MessageBoxIcon.Information)
+        If dresult = DialogResult.Yes Then
             Me.Refresh()
             For Each ChildForm As Form In Me.MdiChildren
                 ChildForm.Close()
             Next
             FrmUpdateHouseNo.MdiParent = Me
             FrmUpdateHouseNo.Show()
-        ElseIf dresult = MsgBoxResult.No Then
+        ElseIf dresult = DialogResult.No Then
             Exit Sub
         End If
     End Sub

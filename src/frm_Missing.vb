@@ -20,7 +20,7 @@ Public Class frm_Missing
         Try
             If conn.State <> ConnectionState.Open Then conn.Open()
 
-            ' Step 1: Get Ac_No values from 'area' table
+            ' Get Ac_No values from 'area' table
             Dim acNoList As New List(Of String)
             Using cmd As New OleDbCommand("SELECT Ac_No FROM area", conn)
                 Using reader As OleDbDataReader = cmd.ExecuteReader()
@@ -42,7 +42,7 @@ Public Class frm_Missing
                 Exit Sub
             End If
 
-            ' Step 2: Join for full list with total voter counts
+            ' Join for full list with total voter counts
             Dim acNoIn As String = String.Join(",", acNoList)
             ' MaxListNo is the highest serial in a part and TotalVoters its row count; a max of
             ' 120 with 117 rows means at least three serials are absent.
@@ -75,13 +75,13 @@ Public Class frm_Missing
             DataGridView1.Columns("MaxListNo").Width = 100
             DataGridView1.Columns("TotalVoters").AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
 
-            ' Step 3: Calculate total voters across all parts based on the same IN clause
+            ' Calculate total voters across all parts based on the same IN clause
             Dim total As Integer = dt.AsEnumerable().Sum(Function(r) Convert.ToInt32(r("TotalVoters")))
             ' This total covers only parts whose AcNo appears in area, so it can be lower than the
             ' database count below.
             lblpartwisetotalvoter.Text = "PartWise Total Voter - " & total.ToString()
 
-            ' Step 4: Total voter in database
+            ' Total voter in database
             Dim countDBSQL As String = "SELECT COUNT(*) FROM voterlist"
             Using db As New OleDbCommand(countDBSQL, conn)
                 lbltotalvoterindatabase.Text = "Total Voter - " & Convert.ToInt32(db.ExecuteScalar()).ToString()

@@ -16,7 +16,7 @@ Public Class frm_PageSummary
         InitializeComponent()
     End Sub
 
-    Private Sub PageCountResult_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frm_PageSummary_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Load ward data and calculate the pages
 
         AddHandler DataGridView1.DataBindingComplete, AddressOf DataGridView1_DataBindingComplete
@@ -86,9 +86,7 @@ Public Class frm_PageSummary
             conn.Open()
         End If
 
-        '————————————————————————————————————————————————
-        ' 1. Query only those areaids that appear in voterlist
-        '------------------------------------------------
+        ' Query only those areaids that appear in voterlist
         Dim listQuery As String = "SELECT DISTINCT area.areaid, area.NAM FROM area INNER JOIN voterlist ON area.areaid = voterlist.areaid ORDER BY area.areaid"
         Dim listCmd As New OleDbCommand(listQuery, conn)
         Dim reader As OleDbDataReader = listCmd.ExecuteReader()
@@ -97,18 +95,14 @@ Public Class frm_PageSummary
             Dim areaid As Integer = Convert.ToInt32(reader("areaid"))
             Dim wardNo As String = reader("NAM").ToString() ' Keep wardNo as String
 
-            '————————————————————————————————————————————————
-            ' 2. Count total voters for this areaid
-            '------------------------------------------------
+            ' Count total voters for this areaid
             Dim countQuery As String = "SELECT COUNT(*) FROM voterlist WHERE areaid = @areaid"
             Dim countCmd As New OleDbCommand(countQuery, conn)
             ' OLE DB binds parameters by position, not by name.
             countCmd.Parameters.AddWithValue("@areaid", areaid)
             Dim voters As Integer = Convert.ToInt32(countCmd.ExecuteScalar())
 
-            '————————————————————————————————————————————————
-            ' 3. Page count logic
-            '------------------------------------------------
+            ' Page count logic
             Dim full As Integer = 0
             Dim half As Integer = 0
 
@@ -134,9 +128,7 @@ Public Class frm_PageSummary
                     End If
                 End If
             End If
-            '————————————————————————————————————————————————
-            ' 4. Store result
-            '------------------------------------------------
+            ' Store result
             results.Add(New PageCountResult() With {
                 .WardNo = wardNo,
                 .Voters = voters,
@@ -164,7 +156,7 @@ Public Class frm_PageSummary
         Public Property HalfPages As Integer
         Public ReadOnly Property WardNoDisplay As String
             Get
-                Return If(WardNo = "TOTAL", "TOTAL", WardNo.ToString())
+                Return If(WardNo = "TOTAL", "TOTAL", WardNo)
             End Get
         End Property
     End Class

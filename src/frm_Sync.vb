@@ -164,12 +164,12 @@ Public Class frm_Sync
 
 
             Dim lastworktxt As String = Path.Combine(Application.StartupPath, "LastWork.txt")
-            ' LastWork.txt needs at least three lines; with fewer, WS(2) throws and the Catch
+            ' LastWork.txt needs at least three lines; with fewer, lines(2) throws and the Catch
             ' below shows the generic error. Lines "A", "B", "C" give
             ' StartupPath\Election\A\B\C\voterlist_.accdb.
-            Dim WS() As String = File.ReadAllLines(lastworktxt)
+            Dim lines() As String = File.ReadAllLines(lastworktxt)
 
-            Dim DBPath As String = Path.Combine(Application.StartupPath, "Election", WS(0), WS(1), WS(2))
+            Dim DBPath As String = Path.Combine(Application.StartupPath, "Election", lines(0), lines(1), lines(2))
             ' error.txt is required too, so a missing log also stops the sync with "DB File
             ' Missing".
             Dim attachmentFile As New List(Of String) From {DBPath & "\voterlist_.accdb", Application.StartupPath & "\error.txt"}

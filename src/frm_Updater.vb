@@ -41,7 +41,7 @@ Public Class frm_Updater
             Return False
         End Try
     End Function
-    Private Sub btnCheckUpdate_Click_1(sender As Object, e As EventArgs) Handles btnCheckUpdate.Click
+    Private Sub btnCheckUpdate_Click(sender As Object, e As EventArgs) Handles btnCheckUpdate.Click
 
         Dim currentVersionFile As String = Application.StartupPath & "\version.txt"
 
