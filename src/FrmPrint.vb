@@ -1,6 +1,5 @@
 Imports System.ComponentModel
 Imports System.IO
-Imports System.Windows.Forms
 Imports System.Data.OleDb
 Imports Microsoft.Reporting.WinForms
 

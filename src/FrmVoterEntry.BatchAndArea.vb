@@ -1,8 +1,5 @@
 Imports System.IO
-Imports ClosedXML.Excel
 Imports System.Data.OleDb
-Imports WelneRex.frmimport
-Imports Microsoft.Reporting.WinForms
 Imports System.Text
 Partial Public Class FrmVoterEntry
     Inherits System.Windows.Forms.Form

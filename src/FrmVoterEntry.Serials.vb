@@ -1,7 +1,5 @@
 Imports System.IO
 Imports System.Data.OleDb
-Imports System.Drawing.Text
-Imports ClosedXML.Excel
 
 Partial Public Class FrmVoterEntry
     Inherits System.Windows.Forms.Form

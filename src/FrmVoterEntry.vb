@@ -1,8 +1,5 @@
 Imports System.Data.OleDb
 Imports System.IO
-Imports System.Runtime.InteropServices
-Imports System.Security.Cryptography
-Imports System.Data.SqlClient
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class FrmVoterEntry

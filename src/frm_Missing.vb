@@ -1,7 +1,5 @@
 Imports System.Data.OleDb
 Imports System.IO
-Imports System.Linq
-Imports System.Windows.Forms
 
 Public Class frm_Missing
     Private filepath As String = Application.StartupPath & "\LastWork.txt"

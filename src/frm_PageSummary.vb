@@ -1,7 +1,5 @@
 Imports System.IO
 Imports System.Data.OleDb
-Imports System.ComponentModel
-Imports ClosedXML
 Public Class frm_PageSummary
     ''' <summary>
     ''' These fields are set when the form is built, so LastWork.txt must exist with at least three

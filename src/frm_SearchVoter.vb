@@ -1,5 +1,4 @@
 Imports System.Data.OleDb
-Imports System.IO
 Imports System.Text
 Public Class frm_SearchVoter
     ''' <summary>

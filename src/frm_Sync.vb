@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.Linq
 
 Public Class frm_Sync
     Private WithEvents bgWorker As New System.ComponentModel.BackgroundWorker
