@@ -58,7 +58,7 @@ Partial Class FrmImport
         Me.ComboBox2 = New System.Windows.Forms.ComboBox()
         Me.BtnImport2 = New System.Windows.Forms.Button()
         Me.BtnImport3 = New System.Windows.Forms.Button()
-        Me.Button5 = New System.Windows.Forms.Button()
+        Me.BtnCancel = New System.Windows.Forms.Button()
         Me.Button6 = New System.Windows.Forms.Button()
         Me.Label12 = New System.Windows.Forms.Label()
         Me.Button7 = New System.Windows.Forms.Button()
@@ -391,14 +391,14 @@ Partial Class FrmImport
         Me.BtnImport3.Text = "Start Import"
         Me.BtnImport3.UseVisualStyleBackColor = True
         '
-        'Button5
+        'BtnCancel
         '
-        Me.Button5.Location = New System.Drawing.Point(218, 327)
-        Me.Button5.Name = "Button5"
-        Me.Button5.Size = New System.Drawing.Size(59, 30)
-        Me.Button5.TabIndex = 34
-        Me.Button5.Text = "Cancel"
-        Me.Button5.UseVisualStyleBackColor = True
+        Me.BtnCancel.Location = New System.Drawing.Point(218, 327)
+        Me.BtnCancel.Name = "BtnCancel"
+        Me.BtnCancel.Size = New System.Drawing.Size(59, 30)
+        Me.BtnCancel.TabIndex = 34
+        Me.BtnCancel.Text = "Cancel"
+        Me.BtnCancel.UseVisualStyleBackColor = True
         '
         'Button6
         '
@@ -481,7 +481,7 @@ Partial Class FrmImport
         Me.Controls.Add(Me.Button7)
         Me.Controls.Add(Me.Label12)
         Me.Controls.Add(Me.Button6)
-        Me.Controls.Add(Me.Button5)
+        Me.Controls.Add(Me.BtnCancel)
         Me.Controls.Add(Me.BtnImport3)
         Me.Controls.Add(Me.BtnImport2)
         Me.Controls.Add(Me.ComboBox2)
@@ -563,7 +563,7 @@ Partial Class FrmImport
     Friend WithEvents ComboBox2 As ComboBox
     Friend WithEvents BtnImport2 As Button
     Friend WithEvents BtnImport3 As Button
-    Friend WithEvents Button5 As Button
+    Friend WithEvents BtnCancel As Button
     Friend WithEvents Button6 As Button
     Friend WithEvents Label12 As Label
     Friend WithEvents Button7 As Button

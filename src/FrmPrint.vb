@@ -23,7 +23,7 @@ Public Class FrmPrint
     Private Sub BtnPrintVoterList_Click(sender As Object, e As EventArgs) Handles BtnPrintVoterList.Click
         ' Sets back the mode flag that Print Addition leaves.
         LblCheckBtn.Text = "Nothing"
-        Dgv_SelectionIndex()
+        PrintVoterList()
     End Sub
 
     Private Function GetSelectData()
@@ -54,7 +54,7 @@ Public Class FrmPrint
     End Function
 
 
-    Private Sub Dgv_SelectionIndex()
+    Private Sub PrintVoterList()
         Try
             Dim RawAreaIDs As String = GetSelectData()
 
@@ -210,7 +210,7 @@ Public Class FrmPrint
         LoadPrinter()
     End Sub
 
-    Private Sub Dgv_SelectionIndex1()
+    Private Sub PrintVoterListMergedOrSeparate()
         Dim selectedAreaIDs As List(Of String) = GetSelectedAreaIDs()
 
         If selectedAreaIDs.Count = 0 Then
@@ -1302,12 +1302,12 @@ Public Class FrmPrint
     End Sub
 
     ''' <summary>
-    ''' Sets the mode flag that Dgv_SelectionIndex, old_VoterList, PrintMergedReport and
+    ''' Sets the mode flag that PrintVoterList, old_VoterList, PrintMergedReport and
     ''' PrintSingleArea compare against; Print Voter List sets it back.
     ''' </summary>
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles BtnAddition.Click
+    Private Sub BtnAddition_Click(sender As Object, e As EventArgs) Handles BtnAddition.Click
         LblCheckBtn.Text = "Print Addition"
-        Dgv_SelectionIndex()
+        PrintVoterList()
     End Sub
 
 

@@ -26,7 +26,7 @@ Partial Public Class FrmVoterEntry
 
     End Sub
 
-    Sub FrmVoterList_DgvLoad()
+    Sub LoadVoterGrid()
         ' If the grid has data (more than just headers) and LblAreaID.Text is not numeric, exit.
         If Dgv1.Rows.Count > 0 AndAlso Not IsNumeric(LblAreaID.Text) Then
             ' This returns only when the grid already has rows. An empty grid with a non-numeric

@@ -411,7 +411,7 @@ Partial Public Class FrmVoterEntry
     End Function
 
 #Disable Warning IDE1006 ' Naming Styles
-    Private Function PhoneticToOdia1(input As String) As String
+    Private Function PhoneticToOdiaInKeyOrder(input As String) As String
         Dim output As String = input
         ' Replacements run in dictionary key order on the growing output. A later key can match
         ' text produced by an earlier one, so the result depends on that order.

@@ -145,7 +145,7 @@ Public Class MenuJobTests
         import.BtnImport2.PerformClick()
         Assert.AreEqual(0, import.Dgv1.Rows.Count)
         StringAssert.StartsWith("That you enter Ac_No or Part_not data doesn't Exist", Messages.Single())
-        import.Button5.PerformClick()
+        import.BtnCancel.PerformClick()
         Assert.IsFalse(import.Visible)
     End Sub
 
