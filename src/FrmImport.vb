@@ -604,7 +604,7 @@ Please Change your Side which are correct")
 
         Return total
     End Function
-    Sub LoadText()
+    Sub LoadAreaId()
         If conn1.State = ConnectionState.Open Then conn1.Close()
         conn1.Open()
 

@@ -22,7 +22,7 @@ Public Class FrmMoveVoter
         LoadVoterGrid(0, Dgv1, LblAreaId1.Text)
         LoadVoterGrid(0, Dgv2, LblAreaId2.Text)
     End Sub
-#Region "LoadSourceArea/LoadTExt1"
+#Region "LoadSourceArea/LoadTargetArea"
     Sub LoadTargetArea()
         If conn.State = ConnectionState.Open Then
             conn.Close()
